@@ -110,6 +110,11 @@ namespace REXUSB61MK2Lib {
             }
         }
         
+        event _DREXUSB61MK2Events_OnEventMsgEventHandler _DREXUSB61MK2Events_Event.OnEventMsg {
+            add { this.add_OnEventMsg(value); }
+            remove { this.remove_OnEventMsg(value); }
+        }
+
         /// <summary>
         /// The container must implement IConnectionPointContainer or the cast throws here.
         /// </summary>

@@ -376,5 +376,7 @@ namespace REXUSB61MK2Lib
         /// </summary>
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall), global::System.Runtime.InteropServices.DispIdAttribute(85)]
         public virtual extern int Usb61mk2I2cReadMasterEx(byte UnitID, [global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.Struct)] object pI2CWriteInfo, [global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.Struct)] ref object pI2CReadInfo);
+
+        public virtual extern event _DREXUSB61MK2Events_OnEventMsgEventHandler OnEventMsg;
     }
 }
