@@ -7,6 +7,7 @@ namespace AxREXUSB61MK2Lib
     using System.Collections.Generic;
     using System.Globalization;
     using System.IO;
+    using System.Runtime.InteropServices;
     using static USB61MK2.DLL;
 
     public sealed class Adapter
@@ -24,6 +25,20 @@ namespace AxREXUSB61MK2Lib
         private short chattering;
         private System.Windows.Forms.Timer interruptTimer;
         private byte lastLevels;
+        private int deviceMode;
+        private int interval;
+        private byte i2cPullup;
+        private int i2cFrequency;
+        private int spiFrequency;
+
+        // The I2C master bus's one target: an AT24C02B-like EEPROM at 50h, with its word address.
+        private const ushort I2cEepromAddress = 0x50;
+        private readonly byte[] i2cEeprom = Filled(256, 0xFF);
+        private byte i2cWordAddress;
+
+        // The SPI master bus's one target: an AT25080A-like EEPROM with its write-enable latch.
+        private readonly byte[] spiEeprom = Filled(1024, 0xFF);
+        private bool spiWriteEnabled;
 
         private Adapter()
         {
@@ -37,6 +52,39 @@ namespace AxREXUSB61MK2Lib
         internal void Unadvise(REXUSB61MK2Lib._DREXUSB61MK2Events sink)
         {
             this.sinks.Remove(sink);
+        }
+
+        private static byte[] Filled(int length, byte value)
+        {
+            byte[] bytes = new byte[length];
+            for (int i = 0; i < length; i++)
+            {
+                bytes[i] = value;
+            }
+            return bytes;
+        }
+
+        /// <summary>
+        /// Reads a struct image that arrives as a byte array boxed in object.
+        /// </summary>
+        private static T Image<T>(object image)
+        {
+            GCHandle pinned = GCHandle.Alloc((byte[])image, GCHandleType.Pinned);
+            try
+            {
+                return (T)Marshal.PtrToStructure(pinned.AddrOfPinnedObject(), typeof(T));
+            }
+            finally
+            {
+                pinned.Free();
+            }
+        }
+
+        private static byte[] Received(IntPtr buffer, uint length)
+        {
+            byte[] bytes = new byte[length];
+            Marshal.Copy(buffer, bytes, 0, (int)length);
+            return bytes;
         }
 
         /// <summary>
@@ -142,6 +190,171 @@ namespace AxREXUSB61MK2Lib
             {
                 this.interruptTimer.Dispose();
                 this.interruptTimer = null;
+            }
+            return RS_SUCCESS;
+        }
+
+        public int Usb61mk2ModeChange(byte unitID, int fDeviceMode)
+        {
+            if (unitID != UnitID)
+            {
+                return RS_CONTROL_ERROR;
+            }
+            this.deviceMode = fDeviceMode;
+            return RS_SUCCESS;
+        }
+
+        public int Usb61mk2SetInterval(byte unitID, int intervalCnt)
+        {
+            if (unitID != UnitID)
+            {
+                return RS_CONTROL_ERROR;
+            }
+            this.interval = intervalCnt;
+            return RS_SUCCESS;
+        }
+
+        public int Usb61mk2I2cPullup(byte unitID, byte fI2cPullup)
+        {
+            if (unitID != UnitID)
+            {
+                return RS_CONTROL_ERROR;
+            }
+            this.i2cPullup = fI2cPullup;
+            return RS_SUCCESS;
+        }
+
+        public int Usb61mk2I2cSetFreq(byte unitID, int dwI2cFreq)
+        {
+            if (unitID != UnitID)
+            {
+                return RS_CONTROL_ERROR;
+            }
+            this.i2cFrequency = dwI2cFreq;
+            return RS_SUCCESS;
+        }
+
+        public int Usb61mk2I2cGetFreqEx(byte unitID, ref int pI2cFreq, ref int pI2cApproFreq)
+        {
+            if (unitID != UnitID)
+            {
+                return RS_CONTROL_ERROR;
+            }
+            pI2cFreq = pI2cApproFreq = this.i2cFrequency;
+            return RS_SUCCESS;
+        }
+
+        public int Usb61mk2SpiSetFreq(byte unitID, object sPIInfo)
+        {
+            if (unitID != UnitID)
+            {
+                return RS_CONTROL_ERROR;
+            }
+            this.spiFrequency = Image<RS_SPI_INFO>(sPIInfo).dwSPIFreq;
+            return RS_SUCCESS;
+        }
+
+        public int Usb61mk2SpiGetFreqEx(byte unitID, ref int pSpiFreq, ref int pSpiApproFreq)
+        {
+            if (unitID != UnitID)
+            {
+                return RS_CONTROL_ERROR;
+            }
+            pSpiFreq = pSpiApproFreq = this.spiFrequency;
+            return RS_SUCCESS;
+        }
+
+        /// <summary>
+        /// The first data byte sets the EEPROM's word address; the rest is stored from there.
+        /// </summary>
+        public int Usb61mk2I2cWriteMaster(byte unitID, object i2CMasterInfo)
+        {
+            if (unitID != UnitID)
+            {
+                return RS_CONTROL_ERROR;
+            }
+            RS_I2C_MASTER_INFO frame = Image<RS_I2C_MASTER_INFO>(i2CMasterInfo);
+            if (frame.DeviceAddress != I2cEepromAddress)
+            {
+                return RS_WRITE_ERROR;
+            }
+            byte[] data = Received(frame.pDataBuf, frame.DataBytes);
+            if (data.Length > 0)
+            {
+                this.i2cWordAddress = data[0];
+            }
+            for (int i = 1; i < data.Length; i++)
+            {
+                this.i2cEeprom[this.i2cWordAddress++] = data[i];
+            }
+            return RS_SUCCESS;
+        }
+
+        /// <summary>
+        /// The write frame's first byte sets the word address; the read frame's buffer receives
+        /// its DataBytes bytes from there.
+        /// </summary>
+        public int Usb61mk2I2cReadMasterEx(byte unitID, object pI2CWriteInfo, ref object pI2CReadInfo)
+        {
+            if (unitID != UnitID)
+            {
+                return RS_CONTROL_ERROR;
+            }
+            RS_I2C_MASTER_INFO write = Image<RS_I2C_MASTER_INFO>(pI2CWriteInfo);
+            RS_I2C_MASTER_INFO read = Image<RS_I2C_MASTER_INFO>(pI2CReadInfo);
+            if (write.DeviceAddress != I2cEepromAddress || read.DeviceAddress != I2cEepromAddress)
+            {
+                return RS_READ_ERROR;
+            }
+            if (write.DataBytes > 0)
+            {
+                this.i2cWordAddress = Received(write.pDataBuf, 1)[0];
+            }
+            byte[] data = new byte[read.DataBytes];
+            for (int i = 0; i < data.Length; i++)
+            {
+                data[i] = this.i2cEeprom[this.i2cWordAddress++];
+            }
+            Marshal.Copy(data, 0, read.pDataBuf, data.Length);
+            return RS_SUCCESS;
+        }
+
+        /// <summary>
+        /// One frame to the SPI EEPROM: opcode, two address bytes (big-endian), then data.
+        /// </summary>
+        public int Usb61mk2SpiTransmitMaster(byte unitID, ref object pSPITransferInfo)
+        {
+            if (unitID != UnitID)
+            {
+                return RS_CONTROL_ERROR;
+            }
+            RS_SPI_TRANSFER_INFO transfer = Image<RS_SPI_TRANSFER_INFO>(pSPITransferInfo);
+            byte[] frame = Received(transfer.pWriteDataBuf, transfer.WriteBytes);
+            if (frame.Length == 0)
+            {
+                return RS_SUCCESS;
+            }
+            int address = ((frame.Length > 1 ? frame[1] : 0) << 8) | (frame.Length > 2 ? frame[2] : 0);
+            switch (frame[0])
+            {
+                case 0x06:
+                    this.spiWriteEnabled = true;
+                    break;
+                case 0x02:
+                    for (int i = 3; this.spiWriteEnabled && i < frame.Length; i++)
+                    {
+                        this.spiEeprom[(address + i - 3) % this.spiEeprom.Length] = frame[i];
+                    }
+                    this.spiWriteEnabled = false;
+                    break;
+                case 0x03:
+                    byte[] data = new byte[transfer.ReadBytes];
+                    for (int i = 0; i < data.Length; i++)
+                    {
+                        data[i] = this.spiEeprom[(address + i) % this.spiEeprom.Length];
+                    }
+                    Marshal.Copy(data, 0, transfer.pReadDataBuf, data.Length);
+                    break;
             }
             return RS_SUCCESS;
         }

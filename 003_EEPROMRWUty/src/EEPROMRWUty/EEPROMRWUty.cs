@@ -931,7 +931,7 @@ namespace EEPROMRWUty
                     }
                     else if (forCheck > 8)
                     {
-                        MessageBox.Show("AT25080A (I2C EEPROM) の仕様上、\n一度に8バイトを越えるデータを書き込むことはできません。",
+                        MessageBox.Show("AT24C02B (I2C EEPROM) の仕様上、\n一度に8バイトを越えるデータを書き込むことはできません。",
                             "データ転送長入力エラー", MessageBoxButtons.OK, MessageBoxIcon.Error);
                         return;
                     }
