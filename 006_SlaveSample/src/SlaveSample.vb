@@ -153,7 +153,8 @@ Public Class SlaveSample
 
         ' Only clicks on the third column, byte data, place the editor over the cell.
         If LVHitInfo.Item IsNot Nothing AndAlso LVHitInfo.Item.SubItems.IndexOf(LVHitInfo.SubItem) = 2 Then
-            DummyTextBox.Text = LVHitInfo.SubItem.Text
+            ' The editor opens empty: two typed digits commit, and the cell's own two would commit at once.
+            DummyTextBox.Text = ""
             ' DummyTextBox and ReadListview share GroupBox4 as parent, so the list's location plus
             ' the cell bounds puts the box over the cell.
             DummyTextBox.Left = ReadListview.Location.X + LVHitInfo.SubItem.Bounds.X
@@ -222,7 +223,7 @@ Public Class SlaveSample
 
     End Sub
 
-    Private Sub DummyTextBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DummyTextBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DummyTextBox.KeyDown
         If e.KeyData = Keys.Return Then
             If DummyTextBox.Text.Length = 1 Then
                 DummyTextBox.Text = "0" + DummyTextBox.Text

@@ -40,6 +40,26 @@ namespace AxREXUSB61MK2Lib
         private readonly byte[] spiEeprom = Filled(1024, 0xFF);
         private bool spiWriteEnabled;
 
+        // The SPI slave emulation: channels 0 and 1, and the status register of each.
+        private byte executionMode;
+        private readonly SlaveChannel[] spiSlave = { new SlaveChannel(typeof(RS_SPI_SLAVE_INFO)), new SlaveChannel(typeof(RS_SPI_SLAVE_INFO)) };
+        private readonly byte[] spiSlaveStatus = new byte[2];
+        private bool spiSlaveRunning;
+
+        /// <summary>
+        /// One slave channel: its config image, kept as written, and its 64 KiB data memory.
+        /// </summary>
+        private sealed class SlaveChannel
+        {
+            internal readonly byte[] Config;
+            internal readonly byte[] Memory = new byte[0x10000];
+
+            internal SlaveChannel(Type info)
+            {
+                this.Config = new byte[Marshal.SizeOf(info)];
+            }
+        }
+
         private Adapter()
         {
         }
@@ -356,6 +376,151 @@ namespace AxREXUSB61MK2Lib
                     Marshal.Copy(data, 0, transfer.pReadDataBuf, data.Length);
                     break;
             }
+            return RS_SUCCESS;
+        }
+
+        public int Usb61mk2SetMode(byte unitID, byte fmode)
+        {
+            if (unitID != UnitID)
+            {
+                return RS_CONTROL_ERROR;
+            }
+            this.executionMode = fmode;
+            return RS_SUCCESS;
+        }
+
+        public int Usb61mk2SpiSlaveStart(byte unitID)
+        {
+            if (unitID != UnitID)
+            {
+                return RS_CONTROL_ERROR;
+            }
+            this.spiSlaveRunning = true;
+            return RS_SUCCESS;
+        }
+
+        public int Usb61mk2SpiSlaveEnd(byte unitID)
+        {
+            if (unitID != UnitID)
+            {
+                return RS_CONTROL_ERROR;
+            }
+            this.spiSlaveRunning = false;
+            return RS_SUCCESS;
+        }
+
+        public int Usb61mk2SpiReadSlaveData(byte unitID, byte channel, int offset, int dataLength, ref object pData)
+        {
+            return ReadSlaveData(this.spiSlave, unitID, channel, offset, dataLength, ref pData);
+        }
+
+        public int Usb61mk2SpiWriteSlaveData(byte unitID, byte channel, int offset, int dataLength, object pData)
+        {
+            return WriteSlaveData(this.spiSlave, unitID, channel, offset, dataLength, pData);
+        }
+
+        public int Usb61mk2SpiReadSlaveConfig(byte unitID, byte channel, ref object pSPISlaveInfo)
+        {
+            return ReadSlaveConfig(this.spiSlave, unitID, channel, ref pSPISlaveInfo);
+        }
+
+        public int Usb61mk2SpiWriteSlaveConfig(byte unitID, byte channel, object sPISlaveInfo)
+        {
+            return WriteSlaveConfig(this.spiSlave, unitID, channel, sPISlaveInfo);
+        }
+
+        /// <summary>
+        /// The instruction is 0 on both channels: no master has sent one.
+        /// </summary>
+        public int Usb61mk2SpiReadSlaveStatus(byte unitID, ref byte pInst0, ref byte pReg0, ref byte pInst1, ref byte pReg1)
+        {
+            if (unitID != UnitID)
+            {
+                return RS_CONTROL_ERROR;
+            }
+            pInst0 = pInst1 = 0;
+            pReg0 = this.spiSlaveStatus[0];
+            pReg1 = this.spiSlaveStatus[1];
+            return RS_SUCCESS;
+        }
+
+        public int Usb61mk2SpiWriteSlaveStatus(byte unitID, byte enable0, byte reg0, byte enable1, byte reg1)
+        {
+            if (unitID != UnitID)
+            {
+                return RS_CONTROL_ERROR;
+            }
+            if (enable0 == 1)
+            {
+                this.spiSlaveStatus[0] = reg0;
+            }
+            if (enable1 == 1)
+            {
+                this.spiSlaveStatus[1] = reg1;
+            }
+            return RS_SUCCESS;
+        }
+
+        /// <summary>
+        /// Fills the array passed in from the channel's memory and hands it back.
+        /// </summary>
+        private static int ReadSlaveData(SlaveChannel[] channels, byte unitID, byte channel, int offset, int dataLength, ref object pData)
+        {
+            if (unitID != UnitID)
+            {
+                return RS_CONTROL_ERROR;
+            }
+            if (channel >= channels.Length || offset + dataLength > channels[channel].Memory.Length)
+            {
+                return RS_OUT_OF_RANGE;
+            }
+            byte[] data = (byte[])pData;
+            Array.Copy(channels[channel].Memory, offset, data, 0, dataLength);
+            pData = data;
+            return RS_SUCCESS;
+        }
+
+        private static int WriteSlaveData(SlaveChannel[] channels, byte unitID, byte channel, int offset, int dataLength, object pData)
+        {
+            if (unitID != UnitID)
+            {
+                return RS_CONTROL_ERROR;
+            }
+            if (channel >= channels.Length || offset + dataLength > channels[channel].Memory.Length)
+            {
+                return RS_OUT_OF_RANGE;
+            }
+            Array.Copy((byte[])pData, 0, channels[channel].Memory, offset, dataLength);
+            return RS_SUCCESS;
+        }
+
+        private static int ReadSlaveConfig(SlaveChannel[] channels, byte unitID, byte channel, ref object info)
+        {
+            if (unitID != UnitID)
+            {
+                return RS_CONTROL_ERROR;
+            }
+            if (channel >= channels.Length)
+            {
+                return RS_OUT_OF_RANGE;
+            }
+            byte[] image = (byte[])info;
+            Array.Copy(channels[channel].Config, image, channels[channel].Config.Length);
+            info = image;
+            return RS_SUCCESS;
+        }
+
+        private static int WriteSlaveConfig(SlaveChannel[] channels, byte unitID, byte channel, object info)
+        {
+            if (unitID != UnitID)
+            {
+                return RS_CONTROL_ERROR;
+            }
+            if (channel >= channels.Length)
+            {
+                return RS_OUT_OF_RANGE;
+            }
+            Array.Copy((byte[])info, channels[channel].Config, channels[channel].Config.Length);
             return RS_SUCCESS;
         }
 
