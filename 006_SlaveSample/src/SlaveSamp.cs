@@ -4,7 +4,7 @@ namespace SlaveSample {
     using System.ComponentModel;
     using System.Windows.Forms;
     using System.Runtime.InteropServices;
-    using USB61MK2.DLL;
+    using static USB61MK2.DLL;
     
     public class SlaveSamp : System.Windows.Forms.Form {
         /// <summary>
@@ -367,7 +367,7 @@ namespace SlaveSample {
             }
             // The unit ID is parsed as a byte on every call, so it must be a decimal 0 to 255.
             lStatus = axREXUSB61MK2.Usb61mk2I2cSlaveStart(System.Byte.Parse(UnitID.Text));
-            if (lStatus != USB61MK2.DLL.USB61MK2_ERROR.USB61MK2_ERROR_NONE) {
+            if (lStatus != USB61MK2.DLL.RS_SUCCESS) {
                 MsgData = String.Format("I2C Slave 開始に失敗しました。\nStatus Code : {0:D}", lStatus);
                 MessageBox.Show(MsgData, "usb61mk2_i2c_slave_start() Failure", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error);
                 return;
@@ -382,7 +382,7 @@ namespace SlaveSample {
                 return;
             }
             lStatus = axREXUSB61MK2.Usb61mk2I2cSlaveEnd(System.Byte.Parse(UnitID.Text));
-            if (lStatus != USB61MK2.DLL.USB61MK2_ERROR.USB61MK2_ERROR_NONE) {
+            if (lStatus != USB61MK2.DLL.RS_SUCCESS) {
                 MsgData = String.Format("I2C Slave 停止に失敗しました。\nStatus Code : {0:D}", lStatus);
                 MessageBox.Show(MsgData, "usb61mk2_i2c_slave_end() Failure", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error);
                 return;
@@ -426,7 +426,7 @@ namespace SlaveSample {
             // it, not from Buff.
             DataPtr                          = Buff;
             lStatus                          = axREXUSB61MK2.Usb61mk2I2cReadSlaveConfig(System.Byte.Parse(UnitID.Text), chData, ref DataPtr);
-            if (lStatus != USB61MK2.DLL.USB61MK2_ERROR.USB61MK2_ERROR_NONE) {
+            if (lStatus != USB61MK2.DLL.RS_SUCCESS) {
                 MsgData = String.Format("I2C Slave Config Readに失敗しました。\nStatus Code : {0:D}", lStatus);
                 MessageBox.Show(MsgData, "usb61mk2_i2c_read_slave_config() Failure", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error);
                 fLoad                        = true;
@@ -618,7 +618,7 @@ namespace SlaveSample {
             Marshal.Copy(DataPtr, Buff, 0, size);
             setdata                                 = Buff;
             lStatus                                 = axREXUSB61MK2.Usb61mk2I2cWriteSlaveConfig(System.Byte.Parse(UnitID.Text), chData, setdata);
-            if (lStatus != USB61MK2.DLL.USB61MK2_ERROR.USB61MK2_ERROR_NONE) {
+            if (lStatus != USB61MK2.DLL.RS_SUCCESS) {
                 MsgData                             = String.Format("I2C Slave Config Writeに失敗しました。\nStatus Code : {0:D}", lStatus);
                 MessageBox.Show(MsgData, "usb61mk2_i2c_write_slave_config() Failure", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error);
             }
@@ -659,7 +659,7 @@ namespace SlaveSample {
                 chData = 1;
             }
             lStatus                              = axREXUSB61MK2.Usb61mk2I2cReadSlaveData(System.Byte.Parse(UnitID.Text), chData, lAdr, lLen, ref ptr);
-            if (lStatus != USB61MK2.DLL.USB61MK2_ERROR.USB61MK2_ERROR_NONE) {
+            if (lStatus != USB61MK2.DLL.RS_SUCCESS) {
                 MsgData = String.Format("I2C Slave Data Readに失敗しました。\nStatus Code : {0:D}", lStatus);
                 MessageBox.Show(MsgData, "usb61mk2_i2c_read_slave_data() Failure", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error);
                 return;
@@ -713,7 +713,7 @@ namespace SlaveSample {
                 chData = 1;
             }
             lStatus                                = axREXUSB61MK2.Usb61mk2I2cWriteSlaveData(System.Byte.Parse(UnitID.Text), chData, lAdr, lLen, ptr);
-            if (lStatus != USB61MK2.DLL.USB61MK2_ERROR.USB61MK2_ERROR_NONE) {
+            if (lStatus != USB61MK2.DLL.RS_SUCCESS) {
                 MsgData            = String.Format("I2C Slave Data Writeに失敗しました。\nStatus Code : {0:D}", lStatus);
                 MessageBox.Show(MsgData, "usb61mk2_i2c_write_slave_data() Failure", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error);
             }
@@ -725,13 +725,13 @@ namespace SlaveSample {
         public Int32 ChangeDevMode(Int32  fDevMode) {
             Int32              lStatus;
             lStatus            = axREXUSB61MK2.Usb61mk2SetMode(System.Byte.Parse(UnitID.Text), (byte)0);
-            if (lStatus != USB61MK2.DLL.USB61MK2_ERROR.USB61MK2_ERROR_NONE) {
+            if (lStatus != USB61MK2.DLL.RS_SUCCESS) {
                 MsgData = String.Format("実行モードの変更に失敗しました。\nStatus Code : {0:D}",lStatus);
                 MessageBox.Show(MsgData, "usb61mk2_set_mode() Failure",System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error);
                 return (lStatus);
             }
             lStatus            = axREXUSB61MK2.Usb61mk2ModeChange(System.Byte.Parse(UnitID.Text), fDevMode);
-            if (lStatus != USB61MK2.DLL.USB61MK2_ERROR.USB61MK2_ERROR_NONE) {
+            if (lStatus != USB61MK2.DLL.RS_SUCCESS) {
                 MsgData = String.Format("動作モードの変更に失敗しました。\nStatus Code : {0:D}", lStatus);
                 MessageBox.Show(MsgData, "usb61mk2_mode_change() Failure", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error);
             }
@@ -785,7 +785,7 @@ namespace SlaveSample {
                     break;
             }
             lStatus = axREXUSB61MK2.Usb61mk2PowerControl(System.Byte.Parse(UnitID.Text), lCnt);
-            if (lStatus != USB61MK2.DLL.USB61MK2_ERROR.USB61MK2_ERROR_NONE) {
+            if (lStatus != USB61MK2.DLL.RS_SUCCESS) {
                 MsgData = String.Format("ターゲットの電源制御に失敗しました。\nStatus Code : {0:D}", lStatus);
                 MessageBox.Show(MsgData, "usb61mk2_power_control() Failure", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error);
             } else {
@@ -1025,7 +1025,7 @@ namespace SlaveSample {
             int lStatus;
             //　動作変更
             lStatus = ChangeDevMode(1);
-            if (lStatus != USB61MK2.DLL.USB61MK2_ERROR.USB61MK2_ERROR_NONE) {
+            if (lStatus != USB61MK2.DLL.RS_SUCCESS) {
                 return;
             }
 

@@ -46,6 +46,10 @@ namespace AxREXUSB61MK2Lib
         private readonly byte[] spiSlaveStatus = new byte[2];
         private bool spiSlaveRunning;
 
+        // The I2C slave emulation: channels 0 and 1.
+        private readonly SlaveChannel[] i2cSlave = { new SlaveChannel(typeof(RS_I2C_SLAVE_INFO)), new SlaveChannel(typeof(RS_I2C_SLAVE_INFO)) };
+        private bool i2cSlaveRunning;
+
         /// <summary>
         /// One slave channel: its config image, kept as written, and its 64 KiB data memory.
         /// </summary>
@@ -459,6 +463,46 @@ namespace AxREXUSB61MK2Lib
                 this.spiSlaveStatus[1] = reg1;
             }
             return RS_SUCCESS;
+        }
+
+        public int Usb61mk2I2cSlaveStart(byte unitID)
+        {
+            if (unitID != UnitID)
+            {
+                return RS_CONTROL_ERROR;
+            }
+            this.i2cSlaveRunning = true;
+            return RS_SUCCESS;
+        }
+
+        public int Usb61mk2I2cSlaveEnd(byte unitID)
+        {
+            if (unitID != UnitID)
+            {
+                return RS_CONTROL_ERROR;
+            }
+            this.i2cSlaveRunning = false;
+            return RS_SUCCESS;
+        }
+
+        public int Usb61mk2I2cReadSlaveData(byte unitID, byte channel, int offset, int dataLength, ref object pData)
+        {
+            return ReadSlaveData(this.i2cSlave, unitID, channel, offset, dataLength, ref pData);
+        }
+
+        public int Usb61mk2I2cWriteSlaveData(byte unitID, byte channel, int offset, int dataLength, object pData)
+        {
+            return WriteSlaveData(this.i2cSlave, unitID, channel, offset, dataLength, pData);
+        }
+
+        public int Usb61mk2I2cReadSlaveConfig(byte unitID, byte channel, ref object pI2CSlaveInfo)
+        {
+            return ReadSlaveConfig(this.i2cSlave, unitID, channel, ref pI2CSlaveInfo);
+        }
+
+        public int Usb61mk2I2cWriteSlaveConfig(byte unitID, byte channel, object i2CSlaveInfo)
+        {
+            return WriteSlaveConfig(this.i2cSlave, unitID, channel, i2CSlaveInfo);
         }
 
         /// <summary>

@@ -38,6 +38,30 @@ namespace CSTests
         }
 
         /// <summary>
+        /// Answers a file dialog as a user would: types the path as the file name and confirms.
+        /// </summary>
+        public static Action<Form> ChooseFile(string path)
+        {
+            return dialog =>
+            {
+                AllControls(dialog).OfType<ComboBox>().First(box => box.DropDownStyle == ComboBoxStyle.DropDown).Text = path;
+                ((Button)dialog.AcceptButton).PerformClick();
+            };
+        }
+
+        private static IEnumerable<Control> AllControls(Control parent)
+        {
+            foreach (Control child in parent.Controls)
+            {
+                yield return child;
+                foreach (Control grandchild in AllControls(child))
+                {
+                    yield return grandchild;
+                }
+            }
+        }
+
+        /// <summary>
         /// The text of a message box, as Mono's message box form keeps it.
         /// </summary>
         public static string MessageText(Form box)
