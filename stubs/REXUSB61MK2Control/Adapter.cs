@@ -10,7 +10,7 @@ namespace AxREXUSB61MK2Lib
     using System.Runtime.InteropServices;
     using static USB61MK2.DLL;
 
-    public sealed class Adapter
+    internal sealed class Adapter
     {
         internal static readonly Adapter Instance = new Adapter();
 
