@@ -117,7 +117,11 @@ Public Class BasicIO
         IDS_IN_PORT0.Text = Hex(InValHex)
       Case &HFF '' out port
         OutValStr = IDE_OUT_PORT0.Text
-        ' The text is read as hex, so "A5" gives 165; values over FF overflow CByte.
+        ' The text is read as hex, so "A5" gives 165; a value outside 00-FF is reported, not written.
+        If Val("&H" & OutValStr) < 0 Or Val("&H" & OutValStr) > &HFF Then
+          IDS_STATUS.Text = "Out value must be 00-FF"
+          Exit Sub
+        End If
         OutValHex = CByte(Val("&H" & OutValStr))
         ret = usb61mk2_set_dio(CByte(Val(UnitID.Text)), OutValHex)
         If ret <> 0 Then

@@ -24,6 +24,18 @@ Public Class BasicIOTests
   End Sub
 
   <Fact>
+  Public Sub OutReportsAValuePastFFAndWritesNothing()
+    Using form As New BasicIO.BasicIO()
+      form.Show()
+      form.IDR_P0_OUT.Checked = True
+      form.IDE_OUT_PORT0.Text = "1A5"
+      form.IDB_PORT0.PerformClick()
+      Assert.Equal("Out value must be 00-FF", form.IDS_STATUS.Text)
+      Assert.All(Lamps(form), Sub(lamp) Assert.Equal(SystemColors.Desktop, lamp.BackColor))
+    End Using
+  End Sub
+
+  <Fact>
   Public Sub InReadsThePinsAndPaintsThem()
     SetPins("5A")
     Using form As New BasicIO.BasicIO()
