@@ -1,4 +1,5 @@
 using System.Linq;
+using System.Reflection;
 using System.Windows.Forms;
 using Xunit;
 using static CSTests.Ui;
@@ -60,6 +61,19 @@ namespace CSTests
                 Execute(form, read: false, address: "10", length: "8");
                 Execute(form, read: true, address: "10", length: "8");
                 Assert.Equal(bytes, ReadRow(form, 8));
+            }
+        }
+
+        [Fact]
+        public void AClickBesideTheWriteRowsOpensNoEditor()
+        {
+            using (EEPROMRWUty.EEPROMRWUty form = Shown(spi: false))
+            {
+                ListView grid = Find<ListView>(form, "WriteListview");
+                System.Drawing.Rectangle row = grid.Items[0].Bounds;
+                MouseEventArgs beside = new MouseEventArgs(MouseButtons.Left, 1, row.Right + 2, row.Top + 2, 0);
+                typeof(Control).GetMethod("OnMouseDown", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(grid, new object[] { beside });
+                Assert.False(Find<TextBox>(form, "DummyTextBox").Visible);
             }
         }
 

@@ -35,7 +35,7 @@ namespace EEPROMRWUty
 
         // DLL Import : Win32API
 
-        [DllImport("kernel32", EntryPoint = "ZeroMemory", SetLastError = true)]
+        [DllImport("kernel32", EntryPoint = "RtlZeroMemory", SetLastError = true)]
         public static extern void ZeroMemory(byte[] ptr, ushort size);
 
 
@@ -171,6 +171,10 @@ namespace EEPROMRWUty
                 DisplayReadData(writeDatagth, readData);
                 bRslt = true;
             }
+            Marshal.FreeCoTaskMem(i2cWriteData1.pDataBuf);
+            Marshal.FreeCoTaskMem(i2cReadData1.pDataBuf);
+            Marshal.FreeHGlobal(buf1);
+            Marshal.FreeHGlobal(buf2);
             return bRslt;
         }
 
@@ -267,6 +271,8 @@ namespace EEPROMRWUty
             else
                 bRslt = true;
 
+            Marshal.FreeCoTaskMem(i2cWriteData.pDataBuf);
+            Marshal.FreeHGlobal(buf);
             return bRslt;
         }
 
@@ -394,6 +400,9 @@ namespace EEPROMRWUty
                     DisplayReadData(ushort.Parse(DataLength.Text), readData);
                     bRslt = true;
                 }
+                Marshal.FreeCoTaskMem(spiData.pWriteDataBuf);
+                Marshal.FreeCoTaskMem(spiData.pReadDataBuf);
+                Marshal.FreeHGlobal(buf1);
             }
             // Write の場合（WriteEnable設定＆Write）
             else if (nDirection == AT25080A_SPI_DIR_WRITE)
@@ -434,6 +443,9 @@ namespace EEPROMRWUty
                 // USB-RS-SPI/3V ボード Transmit
                 // 
                 rsStatus = axREXUSB61MK2.Usb61mk2SpiTransmitMaster(byte.Parse(UnitID.Text), ref o1);
+                Marshal.FreeCoTaskMem(spiDataEnable.pWriteDataBuf);
+                Marshal.FreeCoTaskMem(spiDataEnable.pReadDataBuf);
+                Marshal.FreeHGlobal(buf1);
 
                 if (rsStatus != 0)
                 {
@@ -487,6 +499,9 @@ namespace EEPROMRWUty
                     // USB-RS-SPI/3V ボード Transmit
                     // 
                     rsStatus = axREXUSB61MK2.Usb61mk2SpiTransmitMaster(byte.Parse(UnitID.Text), ref o2);
+                    Marshal.FreeCoTaskMem(spiData.pWriteDataBuf);
+                    Marshal.FreeCoTaskMem(spiData.pReadDataBuf);
+                    Marshal.FreeHGlobal(buf2);
 
                     if (rsStatus != 0)
                     {
@@ -694,6 +709,7 @@ namespace EEPROMRWUty
             object o = buff;                                // object型に変換
 
             rsStatus = axREXUSB61MK2.Usb61mk2SpiSetFreq(byte.Parse(UnitID.Text), o);
+            Marshal.FreeHGlobal(buf);
 
             if (rsStatus != 0)
             {
@@ -1075,6 +1091,13 @@ namespace EEPROMRWUty
                 DummyTextBox.Width = ChangeList.SubItem.Bounds.Width;
                 DummyTextBox.Top = WriteListview.Location.Y + ChangeList.SubItem.Bounds.Y;
                 DummyTextBox.Height = ChangeList.SubItem.Bounds.Height;
+            }
+            // 行の外をクリックした時は編集しない
+            else if (ChangeList.Item == null)
+            {
+                DummyTextBox.Visible = false;
+                fChange = false;
+                return;
             }
             else
             {
