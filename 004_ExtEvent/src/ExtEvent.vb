@@ -113,7 +113,11 @@ Public Class ExtEvent
         Dim irq As Byte
         Dim trg As Byte
         ' The list index 0 to 7 is the DIO bit number, and 2 ^ irq makes the one-bit source mask:
-        ' DIO03 gives 8, DIO07 gives 128.
+        ' DIO03 gives 8, DIO07 gives 128. The lists stay empty when Load stopped early.
+        If IDC_IRQBIT.SelectedIndex < 0 Or IDC_TRGMODE.SelectedIndex < 0 Then
+            IDS_STATUS.Text = "Source bit or trigger not selected"
+            Exit Sub
+        End If
         irq = Val(IDC_IRQBIT.SelectedIndex) '割り込み対象ソースビット
         trg = Val(IDC_TRGMODE.SelectedIndex) 'トリガーモード
 

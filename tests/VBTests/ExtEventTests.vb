@@ -26,6 +26,18 @@ Public Class ExtEventTests
   End Sub
 
   <Fact>
+  Public Sub StartAfterALoadThatFailedReportsTheEmptyLists()
+    Using form As New ExtEvent.ExtEvent()
+      form.UnitID.Text = "1"
+      form.Show()
+      Assert.Equal("Power control failed [CODE:-3]", form.IDS_STATUS.Text)
+      form.UnitID.Text = "0"
+      form.IDB_START_EVENT.PerformClick()
+      Assert.Equal("Source bit or trigger not selected", form.IDS_STATUS.Text)
+    End Using
+  End Sub
+
+  <Fact>
   Public Sub RisingEdgeOnTheChosenPinRaisesTheEvent()
     SetPins("00")
     Using form As ExtEvent.ExtEvent = Started(3, 2)
