@@ -106,11 +106,11 @@ namespace SlaveSample {
         /// Raw byte copies between RS_I2C_SLAVE_INFO and byte arrays. The file format is exactly
         /// the in-memory structure layout, sizeof(RS_I2C_SLAVE_INFO) bytes long.
         /// </summary>
-        [System.Runtime.InteropServices.DllImport("kernel32", EntryPoint = "ZeroMemory", SetLastError = true)]
+        [System.Runtime.InteropServices.DllImport("kernel32", EntryPoint = "RtlZeroMemory", SetLastError = true)]
         public static extern void ZeroMemory(Byte[] ptr, UInt16 size);
-        [System.Runtime.InteropServices.DllImport("kernel32", EntryPoint = "CopyMemory", SetLastError = true)]
+        [System.Runtime.InteropServices.DllImport("kernel32", EntryPoint = "RtlMoveMemory", SetLastError = true)]
         public static extern unsafe UInt32 CopyMemory(RS_I2C_SLAVE_INFO * Destination,Byte[] Source,System.Int32 Length);
-        [System.Runtime.InteropServices.DllImport("kernel32", EntryPoint = "CopyMemory", SetLastError = true)]
+        [System.Runtime.InteropServices.DllImport("kernel32", EntryPoint = "RtlMoveMemory", SetLastError = true)]
         public static extern unsafe UInt32 CopyMemory(Byte[] Destination,RS_I2C_SLAVE_INFO * Source,System.Int32 Length);
         public SlaveSamp() {
             fLoad = false;
@@ -236,16 +236,18 @@ namespace SlaveSample {
         }
         /// <summary>
         /// Keeps the stretch time within a byte, because later code parses it with Byte.Parse.
-        /// MaxLength is 3, so digits alone cannot overflow UInt16. Non-digit text makes Parse
-        /// throw.
+        /// MaxLength is 3, so digits alone cannot overflow UInt16. Text that is not a number, such
+        /// as a letter or a sign, becomes 0.
         /// </summary>
         private void StretchTime_TextChanged(object sender, System.EventArgs e) {
             if(!fLoad) {
                 return;
             }
             if(StretchTime.Text.Length > 0) {
-                UInt16 num = System.UInt16.Parse(StretchTime.Text);
-                if(num > 255) {
+                UInt16 num;
+                if(!System.UInt16.TryParse(StretchTime.Text, out num)) {
+                    StretchTime.Text = "0";
+                } else if(num > 255) {
                     StretchTime.Text = "255";
                 }
             }
@@ -258,8 +260,10 @@ namespace SlaveSample {
                 return;
             }
             if (WriteCycle.Text.Length > 0) {
-                UInt16 num = System.UInt16.Parse(WriteCycle.Text);
-                if (num > 255) {
+                UInt16 num;
+                if (!System.UInt16.TryParse(WriteCycle.Text, out num)) {
+                    WriteCycle.Text = "0";
+                } else if (num > 255) {
                     WriteCycle.Text = "255";
                 }
             }
@@ -268,7 +272,8 @@ namespace SlaveSample {
         /// Opens an in-place editor over the hex byte column (sub-item 2); no other column can be
         /// edited. fChange is true while this code assigns the editor's text, so the validation
         /// handler ignores that assignment. The editor is made visible and focused before the hit
-        /// test. It is moved and refilled only when the click lands on column 2.
+        /// test. It is moved and refilled only when the click lands on column 2, and hidden again
+        /// when it does not.
         /// </summary>
         private void ReadListview_MouseClick(object sender, System.Windows.Forms.MouseEventArgs e) {
             fChange                             = true;
@@ -289,6 +294,9 @@ namespace SlaveSample {
                 DummyTextBox.Top     = ReadListview.Location.Y + ChangeList.SubItem.Bounds.Y;
                 DummyTextBox.Height  = ChangeList.SubItem.Bounds.Height;
                 DummyTextBox.BringToFront();
+            } else {
+                DummyTextBox.Visible         = false;
+                ReadListview.Focus();
             }
             fChange                              = false;
         }
@@ -437,6 +445,7 @@ namespace SlaveSample {
             handle                           = System.Runtime.InteropServices.GCHandle.Alloc(DataPtr, System.Runtime.InteropServices.GCHandleType.Pinned);
             pData                            = handle.AddrOfPinnedObject();
             cInfo                            = (USB61MK2.DLL.RS_I2C_SLAVE_INFO)System.Runtime.InteropServices.Marshal.PtrToStructure(pData, typeof(USB61MK2.DLL.RS_I2C_SLAVE_INFO));
+            handle.Free();
             SlaveAdrs.Text                   = String.Format("{0:X2}", cInfo.DeviceAddress);
             //　サブアドレスサイズ
             if (cInfo.SubAdrsSize   == 0x00) {
@@ -616,6 +625,7 @@ namespace SlaveSample {
             Buff                                    = new byte[size];
             Marshal.StructureToPtr(cInfo, DataPtr, false);
             Marshal.Copy(DataPtr, Buff, 0, size);
+            Marshal.FreeHGlobal(DataPtr);
             setdata                                 = Buff;
             lStatus                                 = axREXUSB61MK2.Usb61mk2I2cWriteSlaveConfig(System.Byte.Parse(UnitID.Text), chData, setdata);
             if (lStatus != USB61MK2.DLL.RS_SUCCESS) {
@@ -667,6 +677,7 @@ namespace SlaveSample {
             handle                               = System.Runtime.InteropServices.GCHandle.Alloc(ptr, System.Runtime.InteropServices.GCHandleType.Pinned);
             Data                                 = handle.AddrOfPinnedObject();
             Marshal.Copy(Data, ldata, 0, lLen);
+            handle.Free();
             for (i = 0; i < lLen; i++) {
                 // The address column is offset plus row: offset 0x20 at row 3 gives "00000023".
                 // Row index i matches Items[i] only because the list was cleared first.
@@ -678,7 +689,8 @@ namespace SlaveSample {
         /// <summary>
         /// Writes the hex column back to the slave memory. Offset and DataLength are read again as
         /// they stand now, so rows 0 to DataLength-1 must exist in the table. Normally they come
-        /// from a read with the same length.
+        /// from a read with the same length; when they do not, an error is shown and nothing is
+        /// written.
         /// </summary>
         private void btnWriteData_Click(object sender, System.EventArgs e) {
             //　内部記憶宣言
@@ -700,6 +712,10 @@ namespace SlaveSample {
             }
             lAdr                                   = System.UInt16.Parse(Offset.Text,     System.Globalization.NumberStyles.HexNumber);
             lLen                                   = System.UInt16.Parse(DataLength.Text, System.Globalization.NumberStyles.HexNumber);
+            if (ReadListview.Items.Count < lLen) {
+                MessageBox.Show("データ長が読込データの行数を越えています。\n先にデータを読み込んでください。", "データ長入力エラー", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error);
+                return;
+            }
             ldata                                  = new Byte[lLen];
             ZeroMemory(ldata, lLen);
             for (i = 0; i < lLen; i++) {
@@ -807,12 +823,12 @@ namespace SlaveSample {
                 Int32 size = sizeof(USB61MK2.DLL.RS_I2C_SLAVE_INFO);
                 Buff = new Byte[size];
                 openFileDialog.Filter = "Dat files{*.dat}|*.dat";
-                openFileDialog.InitialDirectory = System.Windows.Forms.Application.ExecutablePath;
+                openFileDialog.InitialDirectory = System.Windows.Forms.Application.StartupPath;
                 if (openFileDialog.ShowDialog() == DialogResult.Cancel) {
                    return;
                 }
                 System.IO.Stream stream = openFileDialog.OpenFile();
-                if (stream != null) {
+                if (stream != null) using (stream) {
                     stream.Read(Buff, 0, size);
                     // cInfo is a local struct, so its address can be taken directly in the unsafe
                     // block.
@@ -907,13 +923,13 @@ namespace SlaveSample {
             byte                         chData ;
 
             saveFileDialog.Filter = "Dat files{*.dat}|*.dat";
-            saveFileDialog.InitialDirectory = System.Windows.Forms.Application.ExecutablePath;
+            saveFileDialog.InitialDirectory = System.Windows.Forms.Application.StartupPath;
             if (saveFileDialog.ShowDialog() == DialogResult.Cancel) {
                 return;
             }                
             
             System.IO.Stream stream = saveFileDialog.OpenFile();
-            if(stream != null) {
+            if(stream != null) using (stream) {
                 USB61MK2.DLL.RS_I2C_SLAVE_INFO cInfo;
                 Byte[]                  Buff;
                 Int32                   size;

@@ -151,7 +151,8 @@ Public Class SlaveSample
         DummyTextBox.Visible = True
         DummyTextBox.Focus()
 
-        ' Only clicks on the third column, byte data, place the editor over the cell.
+        ' Only clicks on the third column, byte data, place the editor over the cell; any other
+        ' click hides it again.
         If LVHitInfo.Item IsNot Nothing AndAlso LVHitInfo.Item.SubItems.IndexOf(LVHitInfo.SubItem) = 2 Then
             ' The editor opens empty: two typed digits commit, and the cell's own two would commit at once.
             DummyTextBox.Text = ""
@@ -162,6 +163,9 @@ Public Class SlaveSample
             DummyTextBox.Top = ReadListview.Location.Y + LVHitInfo.SubItem.Bounds.Y
             DummyTextBox.Height = LVHitInfo.SubItem.Bounds.Height
             DummyTextBox.BringToFront()
+        Else
+            DummyTextBox.Visible = False
+            ReadListview.Focus()
         End If
 
     End Sub
@@ -338,6 +342,10 @@ Public Class SlaveSample
         ' Length is hex, so "10" writes the hex column of the first 16 rows.
         Datalengthe = Val("&H" & DataLength.Text)
         ReDim WriteData(Datalengthe)
+        If ReadListview.Items.Count < Datalengthe Then
+            MsgBox("データ長が読込データの行数を越えています。" & vbCrLf & "先にデータを読み込んでください。", MsgBoxStyle.OkOnly, "データ長入力エラー")
+            Exit Sub
+        End If
 
         'データライトバッファへの書込み
         For i = 0 To Datalengthe - 1
@@ -399,6 +407,7 @@ Public Class SlaveSample
         If RetCode <> 0 Then
             MsgData = "SPI Slave Config Readに失敗しました。(" & Str(RetCode) & ")"
             MsgBox(MsgData, MsgBoxStyle.OkOnly, "usb61mk2_spi_read_slave_config() Failure")
+            Marshal.FreeHGlobal(ptr)
             Exit Sub
         End If
 
@@ -406,6 +415,7 @@ Public Class SlaveSample
         Marshal.Copy(ReadConfig, 0, ptr, StructSIZ)
         '構造体へ変換する
         udtSpiSlaveInfo = Marshal.PtrToStructure(ptr, GetType(RexUsb61mk2.RS_SPI_SLAVE_INFO))
+        Marshal.FreeHGlobal(ptr)
 
         ' Each on/off option is one fixed value in its own field, for example &H40 for ring on. A
         ' value other than the two listed leaves the combo box unchanged.
@@ -670,6 +680,7 @@ Public Class SlaveSample
         Marshal.StructureToPtr(udtSpiSlaveInfo, ptr, False)
         'コピーされたバッファを送信用の配列にコピーする
         Marshal.Copy(ptr, WriteConfig, 0, StructSIZ)
+        Marshal.FreeHGlobal(ptr)
 
         'コンフィグの書き込み（スレーブコンフィグ）
         RetCode = AxREXUSB61MK2.Usb61mk2SpiWriteSlaveConfig(Val(UnitID.Text), Channel, WriteConfig)
@@ -831,11 +842,11 @@ Public Class SlaveSample
 
         '設定用ファイル読み込みタブの生成
         OpenFileDialog.Filter = "Dat files{*.dat}|*.dat"
-        OpenFileDialog.InitialDirectory = Application.ExecutablePath
-        If OpenFileDialog.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        OpenFileDialog.InitialDirectory = Application.StartupPath
+        If OpenFileDialog.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Marshal.FreeHGlobal(ptr) : Exit Sub
         'OpenFileStream
         stream = OpenFileDialog.OpenFile()
-        If stream Is Nothing Then Exit Sub
+        If stream Is Nothing Then Marshal.FreeHGlobal(ptr) : Exit Sub
         'Fileの読み込み
         stream.Read(ReadFile, 0, StructSIZ)
 
@@ -844,6 +855,7 @@ Public Class SlaveSample
         ' If the file is shorter than the struct, the unread bytes stay zero, so those fields load
         ' as 0.
         udtSpiSlaveInfo = Marshal.PtrToStructure(ptr, GetType(RexUsb61mk2.RS_SPI_SLAVE_INFO))
+        Marshal.FreeHGlobal(ptr)
 
         If udtSpiSlaveInfo.Ring = &H0 Then
             cmbRing.SelectedIndex = 0
@@ -984,11 +996,11 @@ Public Class SlaveSample
 
         '設定用ファイル書込タブの生成
         SaveFileDialog.Filter = "Dat files{*.dat}|*.dat"
-        SaveFileDialog.InitialDirectory = Application.ExecutablePath
-        If SaveFileDialog.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        SaveFileDialog.InitialDirectory = Application.StartupPath
+        If SaveFileDialog.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Marshal.FreeHGlobal(ptr) : Exit Sub
         'OpenFileStream
         stream = SaveFileDialog.OpenFile()
-        If stream Is Nothing Then Exit Sub
+        If stream Is Nothing Then Marshal.FreeHGlobal(ptr) : Exit Sub
 
         If CH0.Checked = True Then
             Channel = 0
@@ -1112,6 +1124,7 @@ Public Class SlaveSample
         Marshal.StructureToPtr(udtSpiSlaveInfo, ptr, False)
         'コピーされたバッファをファイル書込用の配列にコピーする
         Marshal.Copy(ptr, WriteFile, 0, StructSIZ)
+        Marshal.FreeHGlobal(ptr)
         ' The file holds exactly the struct's byte image, StructSIZ bytes, with no header.
         stream.Write(WriteFile, 0, StructSIZ) 'Fileの書込
 

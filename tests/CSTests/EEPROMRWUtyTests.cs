@@ -1,5 +1,4 @@
 using System.Linq;
-using System.Reflection;
 using System.Windows.Forms;
 using Xunit;
 using static CSTests.Ui;
@@ -72,7 +71,7 @@ namespace CSTests
                 ListView grid = Find<ListView>(form, "WriteListview");
                 System.Drawing.Rectangle row = grid.Items[0].Bounds;
                 MouseEventArgs beside = new MouseEventArgs(MouseButtons.Left, 1, row.Right + 2, row.Top + 2, 0);
-                typeof(Control).GetMethod("OnMouseDown", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(grid, new object[] { beside });
+                Raise(grid, "OnMouseDown", beside);
                 Assert.False(Find<TextBox>(form, "DummyTextBox").Visible);
             }
         }

@@ -90,6 +90,42 @@ namespace CSTests
         }
 
         [Fact]
+        public void AClickOutsideTheByteColumnHidesTheEditor()
+        {
+            using (SlaveSample.SlaveSamp form = WithID())
+            {
+                ListView list = Find<ListView>(form, "ReadListview");
+                Click(form, "btnReadData");
+                System.Drawing.Rectangle bits = list.Items[1].SubItems[1].Bounds;
+                Raise(list, "OnMouseClick", new MouseEventArgs(MouseButtons.Left, 1, bits.X + 2, bits.Y + 2, 0));
+                Assert.False(Find<TextBox>(form, "DummyTextBox").Visible);
+            }
+        }
+
+        [Fact]
+        public void AWriteLongerThanTheReadRowsIsRefused()
+        {
+            using (SlaveSample.SlaveSamp form = WithID())
+            {
+                Form box = AnswerModals(() => Click(form, "btnWriteData")).Single();
+                Assert.Equal("データ長入力エラー", box.Text);
+            }
+        }
+
+        [Fact]
+        public void ALetterInStretchTimeOrWriteCycleBecomesZero()
+        {
+            using (SlaveSample.SlaveSamp form = new SlaveSample.SlaveSamp())
+            {
+                form.Show();
+                Type(form, "StretchTime", "a");
+                Type(form, "WriteCycle", "-");
+                Assert.Equal("0", Find<TextBox>(form, "StretchTime").Text);
+                Assert.Equal("0", Find<TextBox>(form, "WriteCycle").Text);
+            }
+        }
+
+        [Fact]
         public void ConfigSavedToAFileIsLoadedBack()
         {
             string path = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") + ".dat");

@@ -17,6 +17,14 @@ namespace CSTests
             return (T)form.Controls.Find(name, true).Single();
         }
 
+        /// <summary>
+        /// Raises a control's event as the user's mouse or keys would, through its On... method.
+        /// </summary>
+        public static void Raise(Control control, string handler, EventArgs e)
+        {
+            typeof(Control).GetMethod(handler, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(control, new object[] { e });
+        }
+
         public static List<Form> AnswerModals(Action action, Action<Form> answer = null)
         {
             HashSet<Form> before = new HashSet<Form>(Application.OpenForms.Cast<Form>());

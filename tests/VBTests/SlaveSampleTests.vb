@@ -60,6 +60,24 @@ Public Class SlaveSampleTests
   End Sub
 
   <Fact>
+  Public Sub AClickOutsideTheByteColumnHidesTheEditor()
+    Using form As SlaveSample.SlaveSample = WithID()
+      form.btnReadData.PerformClick()
+      Dim bits As Rectangle = form.ReadListview.Items(1).SubItems(1).Bounds
+      Raise(form.ReadListview, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, bits.X + 2, bits.Y + 2, 0))
+      Assert.False(form.DummyTextBox.Visible)
+    End Using
+  End Sub
+
+  <Fact>
+  Public Sub AWriteLongerThanTheReadRowsIsRefused()
+    Using form As SlaveSample.SlaveSample = WithID()
+      Dim boxes As List(Of Form) = AnswerModals(Sub() form.btnWriteData.PerformClick(), Sub(box) box.Close())
+      Assert.Equal("データ長入力エラー", boxes.Single().Text)
+    End Using
+  End Sub
+
+  <Fact>
   Public Sub ConfigWrittenIsReadBackIntoTheControls()
     Using form As SlaveSample.SlaveSample = WithID()
       form.cmbRing.SelectedIndex = 1
