@@ -70,6 +70,7 @@ Public Class BasicIO
     Dim InValHex As Byte
     Dim OutValStr As String
     Dim OutValHex As Byte
+    Dim OutVal As Double
 
     Dim Cmd As Integer
 
@@ -118,11 +119,12 @@ Public Class BasicIO
       Case &HFF '' out port
         OutValStr = IDE_OUT_PORT0.Text
         ' The text is read as hex, so "A5" gives 165; a value outside 00-FF is reported, not written.
-        If Val("&H" & OutValStr) < 0 Or Val("&H" & OutValStr) > &HFF Then
+        OutVal = Val("&H" & OutValStr)
+        If OutVal < 0 Or OutVal > &HFF Then
           IDS_STATUS.Text = "Out value must be 00-FF"
           Exit Sub
         End If
-        OutValHex = CByte(Val("&H" & OutValStr))
+        OutValHex = CByte(OutVal)
         ret = usb61mk2_set_dio(CByte(Val(UnitID.Text)), OutValHex)
         If ret <> 0 Then
           IDS_STATUS.Text = "Out port failed [CODE:" & Str(ret) & "]"
