@@ -56,32 +56,28 @@ namespace AxREXUSB61MK2Lib {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2Init", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2Init(hwnd);
-            return retVal;
+            return this.ocx.Usb61mk2Init(hwnd);
         }
         
         public virtual int Usb61mk2StartInterrupt(byte unitID) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2StartInterrupt", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2StartInterrupt(unitID);
-            return retVal;
+            return this.ocx.Usb61mk2StartInterrupt(unitID);
         }
         
         public virtual int Usb61mk2StopInterrupt(byte unitID) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2StopInterrupt", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2StopInterrupt(unitID);
-            return retVal;
+            return this.ocx.Usb61mk2StopInterrupt(unitID);
         }
         
         public virtual int Usb61mk2Reset(byte unitID) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2Reset", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2Reset(unitID);
-            return retVal;
+            return this.ocx.Usb61mk2Reset(unitID);
         }
         
         /// <summary>
@@ -92,40 +88,35 @@ namespace AxREXUSB61MK2Lib {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2GetFwVersion", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2GetFwVersion(unitID, ref pFWMajorVer, ref pFWMinorVer, ref pFPGAMajorVer, ref pFPGAMinorVer);
-            return retVal;
+            return this.ocx.Usb61mk2GetFwVersion(unitID, ref pFWMajorVer, ref pFWMinorVer, ref pFPGAMajorVer, ref pFPGAMinorVer);
         }
         
         public virtual int Usb61mk2LedControl(byte unitID, int fLedState) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2LedControl", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2LedControl(unitID, fLedState);
-            return retVal;
+            return this.ocx.Usb61mk2LedControl(unitID, fLedState);
         }
         
         public virtual int Usb61mk2PowerControl(byte unitID, int fPowerState) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2PowerControl", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2PowerControl(unitID, fPowerState);
-            return retVal;
+            return this.ocx.Usb61mk2PowerControl(unitID, fPowerState);
         }
         
         public virtual int Usb61mk2ModeChange(byte unitID, int fDeviceMode) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2ModeChange", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2ModeChange(unitID, fDeviceMode);
-            return retVal;
+            return this.ocx.Usb61mk2ModeChange(unitID, fDeviceMode);
         }
         
         public virtual int Usb61mk2SetInterval(byte unitID, int intervalCnt) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2SetInterval", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2SetInterval(unitID, intervalCnt);
-            return retVal;
+            return this.ocx.Usb61mk2SetInterval(unitID, intervalCnt);
         }
         
         /// <summary>
@@ -136,112 +127,98 @@ namespace AxREXUSB61MK2Lib {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2GetHwInfo", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2GetHwInfo(unitID, ref pHardwareInfo);
-            return retVal;
+            return this.ocx.Usb61mk2GetHwInfo(unitID, ref pHardwareInfo);
         }
         
         public virtual int Usb61mk2CmdEnd(byte unitID) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2CmdEnd", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2CmdEnd(unitID);
-            return retVal;
+            return this.ocx.Usb61mk2CmdEnd(unitID);
         }
         
         public virtual int Usb61mk2CmdPause(byte unitID) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2CmdPause", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2CmdPause(unitID);
-            return retVal;
+            return this.ocx.Usb61mk2CmdPause(unitID);
         }
         
         public virtual int Usb61mk2SetDioMode(byte unitID, byte bDir, byte bInt, byte bPol, byte bTrg) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2SetDioMode", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2SetDioMode(unitID, bDir, bInt, bPol, bTrg);
-            return retVal;
+            return this.ocx.Usb61mk2SetDioMode(unitID, bDir, bInt, bPol, bTrg);
         }
         
         public virtual int Usb61mk2GetDioMode(byte unitID, ref byte pDir, ref byte pInt, ref byte pPol, ref byte pTrg) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2GetDioMode", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2GetDioMode(unitID, ref pDir, ref pInt, ref pPol, ref pTrg);
-            return retVal;
+            return this.ocx.Usb61mk2GetDioMode(unitID, ref pDir, ref pInt, ref pPol, ref pTrg);
         }
         
         public virtual int Usb61mk2SetDio(byte unitID, byte bData) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2SetDio", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2SetDio(unitID, bData);
-            return retVal;
+            return this.ocx.Usb61mk2SetDio(unitID, bData);
         }
         
         public virtual int Usb61mk2GetDio(byte unitID, ref byte pData) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2GetDio", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2GetDio(unitID, ref pData);
-            return retVal;
+            return this.ocx.Usb61mk2GetDio(unitID, ref pData);
         }
         
         public virtual int Usb61mk2I2cPullup(byte unitID, byte fI2cPullup) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2I2cPullup", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2I2cPullup(unitID, fI2cPullup);
-            return retVal;
+            return this.ocx.Usb61mk2I2cPullup(unitID, fI2cPullup);
         }
         
         public virtual int Usb61mk2I2cBusReset(byte unitID) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2I2cBusReset", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2I2cBusReset(unitID);
-            return retVal;
+            return this.ocx.Usb61mk2I2cBusReset(unitID);
         }
         
         public virtual int Usb61mk2I2cSetFreq(byte unitID, int dwI2cFreq) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2I2cSetFreq", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2I2cSetFreq(unitID, dwI2cFreq);
-            return retVal;
+            return this.ocx.Usb61mk2I2cSetFreq(unitID, dwI2cFreq);
         }
         
         public virtual int Usb61mk2I2cReadMaster(byte unitID, ref object pI2CMasterInfo) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2I2cReadMaster", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2I2cReadMaster(unitID, ref pI2CMasterInfo);
-            return retVal;
+            return this.ocx.Usb61mk2I2cReadMaster(unitID, ref pI2CMasterInfo);
         }
         
         public virtual int Usb61mk2I2cWriteMaster(byte unitID, object i2CMasterInfo) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2I2cWriteMaster", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2I2cWriteMaster(unitID, i2CMasterInfo);
-            return retVal;
+            return this.ocx.Usb61mk2I2cWriteMaster(unitID, i2CMasterInfo);
         }
         
         public virtual int Usb61mk2I2cSlaveStart(byte unitID) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2I2cSlaveStart", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2I2cSlaveStart(unitID);
-            return retVal;
+            return this.ocx.Usb61mk2I2cSlaveStart(unitID);
         }
         
         public virtual int Usb61mk2I2cSlaveEnd(byte unitID) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2I2cSlaveEnd", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2I2cSlaveEnd(unitID);
-            return retVal;
+            return this.ocx.Usb61mk2I2cSlaveEnd(unitID);
         }
         
         /// <summary>
@@ -252,32 +229,28 @@ namespace AxREXUSB61MK2Lib {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2I2cReadSlaveData", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2I2cReadSlaveData(unitID, channel, offset, dataLength, ref pData);
-            return retVal;
+            return this.ocx.Usb61mk2I2cReadSlaveData(unitID, channel, offset, dataLength, ref pData);
         }
         
         public virtual int Usb61mk2I2cWriteSlaveData(byte unitID, byte channel, int offset, int dataLength, object pData) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2I2cWriteSlaveData", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2I2cWriteSlaveData(unitID, channel, offset, dataLength, pData);
-            return retVal;
+            return this.ocx.Usb61mk2I2cWriteSlaveData(unitID, channel, offset, dataLength, pData);
         }
         
         public virtual int Usb61mk2SpiSetFreq(byte unitID, object sPIInfo) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2SpiSetFreq", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2SpiSetFreq(unitID, sPIInfo);
-            return retVal;
+            return this.ocx.Usb61mk2SpiSetFreq(unitID, sPIInfo);
         }
         
         public virtual int Usb61mk2SpiGetFreq(byte unitID, ref object pSPIInfo) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2SpiGetFreq", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2SpiGetFreq(unitID, ref pSPIInfo);
-            return retVal;
+            return this.ocx.Usb61mk2SpiGetFreq(unitID, ref pSPIInfo);
         }
         
         /// <summary>
@@ -288,56 +261,49 @@ namespace AxREXUSB61MK2Lib {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2SpiTransmitMaster", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2SpiTransmitMaster(unitID, ref pSPITransferInfo);
-            return retVal;
+            return this.ocx.Usb61mk2SpiTransmitMaster(unitID, ref pSPITransferInfo);
         }
         
         public virtual int Usb61mk2SpiSlaveStart(byte unitID) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2SpiSlaveStart", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2SpiSlaveStart(unitID);
-            return retVal;
+            return this.ocx.Usb61mk2SpiSlaveStart(unitID);
         }
         
         public virtual int Usb61mk2SpiSlaveEnd(byte unitID) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2SpiSlaveEnd", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2SpiSlaveEnd(unitID);
-            return retVal;
+            return this.ocx.Usb61mk2SpiSlaveEnd(unitID);
         }
         
         public virtual int Usb61mk2SpiReadSlaveData(byte unitID, byte channel, int offset, int dataLength, ref object pData) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2SpiReadSlaveData", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2SpiReadSlaveData(unitID, channel, offset, dataLength, ref pData);
-            return retVal;
+            return this.ocx.Usb61mk2SpiReadSlaveData(unitID, channel, offset, dataLength, ref pData);
         }
         
         public virtual int Usb61mk2SpiWriteSlaveData(byte unitID, byte channel, int offset, int dataLength, object pData) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2SpiWriteSlaveData", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2SpiWriteSlaveData(unitID, channel, offset, dataLength, pData);
-            return retVal;
+            return this.ocx.Usb61mk2SpiWriteSlaveData(unitID, channel, offset, dataLength, pData);
         }
         
         public virtual int Usb61mk2SetReg(byte unitID, object regInfo) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2SetReg", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2SetReg(unitID, regInfo);
-            return retVal;
+            return this.ocx.Usb61mk2SetReg(unitID, regInfo);
         }
         
         public virtual int Usb61mk2GetReg(byte unitID, ref object pRegInfo) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2GetReg", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2GetReg(unitID, ref pRegInfo);
-            return retVal;
+            return this.ocx.Usb61mk2GetReg(unitID, ref pRegInfo);
         }
         
         /// <summary>
@@ -348,128 +314,112 @@ namespace AxREXUSB61MK2Lib {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2WaitProcess", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2WaitProcess(unitID, wTime);
-            return retVal;
+            return this.ocx.Usb61mk2WaitProcess(unitID, wTime);
         }
         
         public virtual int Usb61mk2WaitInterrupt(byte unitID, int wTime) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2WaitInterrupt", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2WaitInterrupt(unitID, wTime);
-            return retVal;
+            return this.ocx.Usb61mk2WaitInterrupt(unitID, wTime);
         }
         
         public virtual int Usb61mk2ResetCode(byte unitID, int waitTime) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2ResetCode", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2ResetCode(unitID, waitTime);
-            return retVal;
+            return this.ocx.Usb61mk2ResetCode(unitID, waitTime);
         }
         
         public virtual int Usb61mk2ExecuteCode(byte unitID, object pData) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2ExecuteCode", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2ExecuteCode(unitID, pData);
-            return retVal;
+            return this.ocx.Usb61mk2ExecuteCode(unitID, pData);
         }
         
         public virtual int Usb61mk2GetStateDevice(byte unitID, ref object pData) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2GetStateDevice", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2GetStateDevice(unitID, ref pData);
-            return retVal;
+            return this.ocx.Usb61mk2GetStateDevice(unitID, ref pData);
         }
         
         public virtual int Usb61mk2GetBufferSize(byte unitID, ref object pData) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2GetBufferSize", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2GetBufferSize(unitID, ref pData);
-            return retVal;
+            return this.ocx.Usb61mk2GetBufferSize(unitID, ref pData);
         }
         
         public virtual int Usb61mk2GetRegistValue(byte unitID, ref object pData) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2GetRegistValue", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2GetRegistValue(unitID, ref pData);
-            return retVal;
+            return this.ocx.Usb61mk2GetRegistValue(unitID, ref pData);
         }
         
         public virtual int Usb61mk2GetStateHw(byte unitID, ref object pData) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2GetStateHw", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2GetStateHw(unitID, ref pData);
-            return retVal;
+            return this.ocx.Usb61mk2GetStateHw(unitID, ref pData);
         }
         
         public virtual int Usb61mk2GetVersionFw(byte unitID, ref object pData) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2GetVersionFw", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2GetVersionFw(unitID, ref pData);
-            return retVal;
+            return this.ocx.Usb61mk2GetVersionFw(unitID, ref pData);
         }
         
         public virtual int Usb61mk2GetOverTick(byte unitID, ref object pData) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2GetOverTick", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2GetOverTick(unitID, ref pData);
-            return retVal;
+            return this.ocx.Usb61mk2GetOverTick(unitID, ref pData);
         }
         
         public virtual int Usb61mk2ReadEeprom(byte unitID, int address, int dataLength, ref object pData) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2ReadEeprom", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2ReadEeprom(unitID, address, dataLength, ref pData);
-            return retVal;
+            return this.ocx.Usb61mk2ReadEeprom(unitID, address, dataLength, ref pData);
         }
         
         public virtual int Usb61mk2WriteEeprom(byte unitID, int address, int dataLength, object pData) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2WriteEeprom", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2WriteEeprom(unitID, address, dataLength, pData);
-            return retVal;
+            return this.ocx.Usb61mk2WriteEeprom(unitID, address, dataLength, pData);
         }
         
         public virtual int Usb61mk2ReadCpuMemory(byte unitID, int address, int dataLength, ref object pData) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2ReadCpuMemory", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2ReadCpuMemory(unitID, address, dataLength, ref pData);
-            return retVal;
+            return this.ocx.Usb61mk2ReadCpuMemory(unitID, address, dataLength, ref pData);
         }
         
         public virtual int Usb61mk2WriteCpuMemory(byte unitID, int address, int dataLength, object pData) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2WriteCpuMemory", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2WriteCpuMemory(unitID, address, dataLength, pData);
-            return retVal;
+            return this.ocx.Usb61mk2WriteCpuMemory(unitID, address, dataLength, pData);
         }
         
         public virtual int Usb61mk2ReadPld(byte unitID, int address, int dataLength, ref object pData) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2ReadPld", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2ReadPld(unitID, address, dataLength, ref pData);
-            return retVal;
+            return this.ocx.Usb61mk2ReadPld(unitID, address, dataLength, ref pData);
         }
         
         public virtual int Usb61mk2WritePld(byte unitID, int address, int dataLength, object pData) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2WritePld", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2WritePld(unitID, address, dataLength, pData);
-            return retVal;
+            return this.ocx.Usb61mk2WritePld(unitID, address, dataLength, pData);
         }
         
         /// <summary>
@@ -480,16 +430,14 @@ namespace AxREXUSB61MK2Lib {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("USB61mk2CtrlGetTransfer", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.USB61mk2CtrlGetTransfer(unitID, bRequestType, bRequest, wValue, wIndex, dataLength, ref pData);
-            return retVal;
+            return this.ocx.USB61mk2CtrlGetTransfer(unitID, bRequestType, bRequest, wValue, wIndex, dataLength, ref pData);
         }
         
         public virtual int USB61mk2CtrlSetTransfer(byte unitID, byte bRequestType, byte bRequest, int wValue, int wIndex, int dataLength, object pData) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("USB61mk2CtrlSetTransfer", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.USB61mk2CtrlSetTransfer(unitID, bRequestType, bRequest, wValue, wIndex, dataLength, pData);
-            return retVal;
+            return this.ocx.USB61mk2CtrlSetTransfer(unitID, bRequestType, bRequest, wValue, wIndex, dataLength, pData);
         }
         
         /// <summary>
@@ -500,56 +448,49 @@ namespace AxREXUSB61MK2Lib {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("USB61mk2BulkTransfer", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.USB61mk2BulkTransfer(unitID, pSendData, sendLength, ref pRecvData, recvLength);
-            return retVal;
+            return this.ocx.USB61mk2BulkTransfer(unitID, pSendData, sendLength, ref pRecvData, recvLength);
         }
         
         public virtual int Usb61mk2I2cReadSlaveConfig(byte unitID, byte channel, ref object pI2CSlaveInfo) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2I2cReadSlaveConfig", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2I2cReadSlaveConfig(unitID, channel, ref pI2CSlaveInfo);
-            return retVal;
+            return this.ocx.Usb61mk2I2cReadSlaveConfig(unitID, channel, ref pI2CSlaveInfo);
         }
         
         public virtual int Usb61mk2I2cWriteSlaveConfig(byte unitID, byte channel, object i2CSlaveInfo) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2I2cWriteSlaveConfig", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2I2cWriteSlaveConfig(unitID, channel, i2CSlaveInfo);
-            return retVal;
+            return this.ocx.Usb61mk2I2cWriteSlaveConfig(unitID, channel, i2CSlaveInfo);
         }
         
         public virtual int Usb61mk2SpiReadSlaveConfig(byte unitID, byte channel, ref object pSPISlaveInfo) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2SpiReadSlaveConfig", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2SpiReadSlaveConfig(unitID, channel, ref pSPISlaveInfo);
-            return retVal;
+            return this.ocx.Usb61mk2SpiReadSlaveConfig(unitID, channel, ref pSPISlaveInfo);
         }
         
         public virtual int Usb61mk2SpiWriteSlaveConfig(byte unitID, byte channel, object sPISlaveInfo) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2SpiWriteSlaveConfig", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2SpiWriteSlaveConfig(unitID, channel, sPISlaveInfo);
-            return retVal;
+            return this.ocx.Usb61mk2SpiWriteSlaveConfig(unitID, channel, sPISlaveInfo);
         }
         
         public virtual int Usb61mk2SetMode(byte unitID, byte fmode) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2SetMode", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2SetMode(unitID, fmode);
-            return retVal;
+            return this.ocx.Usb61mk2SetMode(unitID, fmode);
         }
         
         public virtual int Usb61mk2WaitReadStatus(byte unitID, byte rDSR, byte bit, byte value, int dwTime) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2WaitReadStatus", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2WaitReadStatus(unitID, rDSR, bit, value, dwTime);
-            return retVal;
+            return this.ocx.Usb61mk2WaitReadStatus(unitID, rDSR, bit, value, dwTime);
         }
         
         /// <summary>
@@ -561,160 +502,140 @@ namespace AxREXUSB61MK2Lib {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2SpiTransmitMasterFast", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2SpiTransmitMasterFast(unitID, wRENInfo, ref pSPITransferInfo, rDSR, bit, value, dwTime);
-            return retVal;
+            return this.ocx.Usb61mk2SpiTransmitMasterFast(unitID, wRENInfo, ref pSPITransferInfo, rDSR, bit, value, dwTime);
         }
         
         public virtual int Usb61mk2SpiTransmitMasterQuadFast(byte unitID, object wRENInfo, ref object pSPITransferInfo, byte rDSR, byte bit, byte value, int dwTime) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2SpiTransmitMasterQuadFast", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2SpiTransmitMasterQuadFast(unitID, wRENInfo, ref pSPITransferInfo, rDSR, bit, value, dwTime);
-            return retVal;
+            return this.ocx.Usb61mk2SpiTransmitMasterQuadFast(unitID, wRENInfo, ref pSPITransferInfo, rDSR, bit, value, dwTime);
         }
         
         public virtual int Usb61mk2SpiReadSlaveStatus(byte unitID, ref byte pInst0, ref byte pReg0, ref byte pInst1, ref byte pReg1) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2SpiReadSlaveStatus", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2SpiReadSlaveStatus(unitID, ref pInst0, ref pReg0, ref pInst1, ref pReg1);
-            return retVal;
+            return this.ocx.Usb61mk2SpiReadSlaveStatus(unitID, ref pInst0, ref pReg0, ref pInst1, ref pReg1);
         }
         
         public virtual int Usb61mk2SpiWriteSlaveStatus(byte unitID, byte enable0, byte reg0, byte enable1, byte reg1) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2SpiWriteSlaveStatus", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2SpiWriteSlaveStatus(unitID, enable0, reg0, enable1, reg1);
-            return retVal;
+            return this.ocx.Usb61mk2SpiWriteSlaveStatus(unitID, enable0, reg0, enable1, reg1);
         }
         
         public virtual int Usb61mk2I2cSend(byte unitID, object i2CSendInfo) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2I2cSend", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2I2cSend(unitID, i2CSendInfo);
-            return retVal;
+            return this.ocx.Usb61mk2I2cSend(unitID, i2CSendInfo);
         }
         
         public virtual int Usb61mk2I2cResetDevice(byte unitID, byte mode) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2I2cResetDevice", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2I2cResetDevice(unitID, mode);
-            return retVal;
+            return this.ocx.Usb61mk2I2cResetDevice(unitID, mode);
         }
         
         public virtual int Usb61mk2I2cAcknowledge(byte unitID, object i2CAcknowledgeInfo) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2I2cAcknowledge", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2I2cAcknowledge(unitID, i2CAcknowledgeInfo);
-            return retVal;
+            return this.ocx.Usb61mk2I2cAcknowledge(unitID, i2CAcknowledgeInfo);
         }
         
         public virtual int Usb61mk2I2cReadMasterConfig(byte unitID, ref object pI2CMasterInfo) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2I2cReadMasterConfig", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2I2cReadMasterConfig(unitID, ref pI2CMasterInfo);
-            return retVal;
+            return this.ocx.Usb61mk2I2cReadMasterConfig(unitID, ref pI2CMasterInfo);
         }
         
         public virtual int Usb61mk2I2cWriteMasterConfig(byte unitID, byte fDevAdrs, byte fAdrs10, byte fSpeed, object i2CMasterInfo) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2I2cWriteMasterConfig", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2I2cWriteMasterConfig(unitID, fDevAdrs, fAdrs10, fSpeed, i2CMasterInfo);
-            return retVal;
+            return this.ocx.Usb61mk2I2cWriteMasterConfig(unitID, fDevAdrs, fAdrs10, fSpeed, i2CMasterInfo);
         }
         
         public virtual int Usb61mk2I2cReadMasterData(byte unitID, ref object pI2CMasterInfo) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2I2cReadMasterData", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2I2cReadMasterData(unitID, ref pI2CMasterInfo);
-            return retVal;
+            return this.ocx.Usb61mk2I2cReadMasterData(unitID, ref pI2CMasterInfo);
         }
         
         public virtual int Usb61mk2I2cWriteMasterData(byte unitID, object i2CMasterInfo) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2I2cWriteMasterData", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2I2cWriteMasterData(unitID, i2CMasterInfo);
-            return retVal;
+            return this.ocx.Usb61mk2I2cWriteMasterData(unitID, i2CMasterInfo);
         }
         
         public virtual int Usb61mk2I2cMasterAcknowledge(byte unitID, object i2CAcknowledgeInfo) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2I2cMasterAcknowledge", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2I2cMasterAcknowledge(unitID, i2CAcknowledgeInfo);
-            return retVal;
+            return this.ocx.Usb61mk2I2cMasterAcknowledge(unitID, i2CAcknowledgeInfo);
         }
         
         public virtual int Usb61mk2SpiGetSlaveSelect(byte unitID, ref byte pMode, ref byte pState) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2SpiGetSlaveSelect", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2SpiGetSlaveSelect(unitID, ref pMode, ref pState);
-            return retVal;
+            return this.ocx.Usb61mk2SpiGetSlaveSelect(unitID, ref pMode, ref pState);
         }
         
         public virtual int Usb61mk2SpiSetSlaveSelect(byte unitID, byte bMode, byte bState) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2SpiSetSlaveSelect", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2SpiSetSlaveSelect(unitID, bMode, bState);
-            return retVal;
+            return this.ocx.Usb61mk2SpiSetSlaveSelect(unitID, bMode, bState);
         }
         
         public virtual int Usb61mk2SpiReadMasterConfig(byte unitID, ref object pSPITransferInfo) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2SpiReadMasterConfig", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2SpiReadMasterConfig(unitID, ref pSPITransferInfo);
-            return retVal;
+            return this.ocx.Usb61mk2SpiReadMasterConfig(unitID, ref pSPITransferInfo);
         }
         
         public virtual int Usb61mk2SpiWriteMasterConfig(byte unitID, byte fMulti, byte fTransbit, object pSPITransferInfo) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2SpiWriteMasterConfig", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2SpiWriteMasterConfig(unitID, fMulti, fTransbit, pSPITransferInfo);
-            return retVal;
+            return this.ocx.Usb61mk2SpiWriteMasterConfig(unitID, fMulti, fTransbit, pSPITransferInfo);
         }
         
         public virtual int Usb61mk2SpiTransmit(byte unitID, ref object pSPITransferInfo) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2SpiTransmit", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2SpiTransmit(unitID, ref pSPITransferInfo);
-            return retVal;
+            return this.ocx.Usb61mk2SpiTransmit(unitID, ref pSPITransferInfo);
         }
         
         public virtual int Usb61mk2GetResetStatus(byte unitID, ref byte pStatus) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2GetResetStatus", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2GetResetStatus(unitID, ref pStatus);
-            return retVal;
+            return this.ocx.Usb61mk2GetResetStatus(unitID, ref pStatus);
         }
         
         public virtual int Usb61mk2I2cGetFreqEx(byte unitID, ref int pI2cFreq, ref int pI2cApproFreq) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2I2cGetFreqEx", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2I2cGetFreqEx(unitID, ref pI2cFreq, ref pI2cApproFreq);
-            return retVal;
+            return this.ocx.Usb61mk2I2cGetFreqEx(unitID, ref pI2cFreq, ref pI2cApproFreq);
         }
         
         public virtual int Usb61mk2SpiGetFreqEx(byte unitID, ref int pSpiFreq, ref int pSpiApproFreq) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2SpiGetFreqEx", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2SpiGetFreqEx(unitID, ref pSpiFreq, ref pSpiApproFreq);
-            return retVal;
+            return this.ocx.Usb61mk2SpiGetFreqEx(unitID, ref pSpiFreq, ref pSpiApproFreq);
         }
         
         /// <summary>
@@ -724,40 +645,35 @@ namespace AxREXUSB61MK2Lib {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2SetDioChattering", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2SetDioChattering(unitID, wTime);
-            return retVal;
+            return this.ocx.Usb61mk2SetDioChattering(unitID, wTime);
         }
         
         public virtual int Usb61mk2GetDioChattering(byte unitID, ref short pTime) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2GetDioChattering", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2GetDioChattering(unitID, ref pTime);
-            return retVal;
+            return this.ocx.Usb61mk2GetDioChattering(unitID, ref pTime);
         }
         
         public virtual int Usb61mk2GetSerial(byte unitID, int dataLength, ref object pData) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2GetSerial", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2GetSerial(unitID, dataLength, ref pData);
-            return retVal;
+            return this.ocx.Usb61mk2GetSerial(unitID, dataLength, ref pData);
         }
         
         public virtual int Usb61mk2Lock(byte unitID) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2Lock", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2Lock(unitID);
-            return retVal;
+            return this.ocx.Usb61mk2Lock(unitID);
         }
         
         public virtual int Usb61mk2Unlock(byte unitID) {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2Unlock", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2Unlock(unitID);
-            return retVal;
+            return this.ocx.Usb61mk2Unlock(unitID);
         }
         
         /// <summary>
@@ -768,8 +684,7 @@ namespace AxREXUSB61MK2Lib {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Usb61mk2I2cReadMasterEx", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Usb61mk2I2cReadMasterEx(unitID, pI2CWriteInfo, ref pI2CReadInfo);
-            return retVal;
+            return this.ocx.Usb61mk2I2cReadMasterEx(unitID, pI2CWriteInfo, ref pI2CReadInfo);
         }
         
         /// <summary>

@@ -37,11 +37,9 @@ namespace AxREXUSB61MK2Lib
         public virtual void OnEventMsg(int wParam, int lParam)
         {
             // Each notification gets its own arguments object.
-            _DREXUSB61MK2Events_OnEventMsgEvent e = new _DREXUSB61MK2Events_OnEventMsgEvent(wParam, lParam);
             // Passes the wrapper control, not this multicaster, as sender, so subscribers see the
             // control that owns the event.
-            parent.RaiseOnOnEventMsg(this.parent, e);
-            return;
+            parent.RaiseOnOnEventMsg(this.parent, new _DREXUSB61MK2Events_OnEventMsgEvent(wParam, lParam));
         }
     }
 
