@@ -68,11 +68,8 @@ Public Class BasicIO
 
     Dim PowerVal As Integer
     Dim InValHex As Byte
-    Dim OutValStr As String
     Dim OutValHex As Byte
     Dim OutVal As Double
-
-    Dim Cmd As Integer
 
     '' 出力電圧設定
     PowerVal = 0
@@ -106,8 +103,7 @@ Public Class BasicIO
 
     ' Only &H0 and &HFF reach the port; any other value skips port access and only repaints the
     ' lamps.
-    Cmd = DirBitmap And &HFF
-    Select Case Cmd
+    Select Case DirBitmap
       Case &H0 '' in port
         ret = usb61mk2_get_dio(CByte(Val(UnitID.Text)), InValHex)
         If ret <> 0 Then
@@ -117,9 +113,8 @@ Public Class BasicIO
         OnOffBit = InValHex
         IDS_IN_PORT0.Text = Hex(InValHex)
       Case &HFF '' out port
-        OutValStr = IDE_OUT_PORT0.Text
         ' The text is read as hex, so "A5" gives 165; a value outside 00-FF is reported, not written.
-        OutVal = Val("&H" & OutValStr)
+        OutVal = Val("&H" & IDE_OUT_PORT0.Text)
         If OutVal < 0 Or OutVal > &HFF Then
           IDS_STATUS.Text = "Out value must be 00-FF"
           Exit Sub
