@@ -58,8 +58,8 @@ namespace EEPROMRWUty
             // リード用の変数設定//
             byte targetAdrs;            // ターゲットアドレス
             ushort eeAdrs;              // 開始アドレス            
-            ushort addrgth;             // 開始アドレスのバイト数
-            ushort writeDatagth;        // 有効データ配列の大きさ
+            ushort addrLength;          // 開始アドレスのバイト数
+            ushort writeDataLength;     // 有効データ配列の大きさ
             byte [] StartAdrs;          // 開始アドレス配列
             byte [] readData;           // リードデータ格納バッファ
             bool bRslt = false;
@@ -68,7 +68,7 @@ namespace EEPROMRWUty
             // throws before any transfer starts.
             targetAdrs = byte.Parse(TargetAdrs.Text, System.Globalization.NumberStyles.HexNumber);  //ターゲットデバイスアドレスの格納
             eeAdrs = ushort.Parse(EEPROMAdrs.Text, System.Globalization.NumberStyles.HexNumber);    //EEPROMアドレスの格納
-            writeDatagth = ushort.Parse(DataLength.Text);   //データ長を格納
+            writeDataLength = ushort.Parse(DataLength.Text); //データ長を格納
             StartAdrs = new byte[2];
 
             // サブアドレスの取得＆MSB/LSBに分割
@@ -79,18 +79,18 @@ namespace EEPROMRWUty
                 // gives 0x01 then 0xA2, and "00FF" gives 0x00 then 0xFF.
                 StartAdrs[0] = (byte)(eeAdrs >> 8);
                 StartAdrs[1] = (byte)(eeAdrs & 0xFF);
-                addrgth = 2;
+                addrLength = 2;
             }
             else
             {
                 StartAdrs[0] = (byte)(eeAdrs);
-                addrgth = 1;
+                addrLength = 1;
             }
 
             // The buffer has one element more than the requested length; only the first
-            // writeDatagth bytes are filled and shown.
-            readData = new byte[writeDatagth + 1];
-            ZeroMemory(readData, writeDatagth);
+            // writeDataLength bytes are filled and shown.
+            readData = new byte[writeDataLength + 1];
+            ZeroMemory(readData, writeDataLength);
 
             // 送信するI2Cデータバッファを作成 //
 
@@ -106,10 +106,10 @@ namespace EEPROMRWUty
             i2cWriteData1.StopCondition = 0;                // ストップコンディション             
             i2cWriteData1.Addr10 = 0;                       // 10ビットアドレスモード (0: オフ / 1: オン)
             i2cWriteData1.SubAddress = 0;                   // サブアドレス
-            i2cWriteData1.DataBytes = addrgth;              // データバイト数
+            i2cWriteData1.DataBytes = addrLength;           // データバイト数
             // MarshalでpDataBuf分のメモリをアンマネージドに確保し、IntPtrへの参照を返す            
-            i2cWriteData1.pDataBuf = (IntPtr)Marshal.AllocCoTaskMem(addrgth);
-            Marshal.Copy(StartAdrs, 0, i2cWriteData1.pDataBuf, addrgth);   // 送信するデータバッファ
+            i2cWriteData1.pDataBuf = Marshal.AllocCoTaskMem(addrLength);
+            Marshal.Copy(StartAdrs, 0, i2cWriteData1.pDataBuf, addrLength); // 送信するデータバッファ
             // byte[]へ変換するためのバッファサイズ取得
             ushort size = (ushort)Marshal.SizeOf(i2cWriteData1);
             // アンマネージドメモリに確保
@@ -133,9 +133,9 @@ namespace EEPROMRWUty
             i2cReadData1.Addr10 = 0;                        // 10ビットアドレスモード (0: オフ / 1: オン)
             i2cReadData1.SubAddress = 0;                    // サブアドレス
             // DataBytes and the pDataBuf block both use the requested read length.
-            i2cReadData1.DataBytes = writeDatagth;          // データバイト数
+            i2cReadData1.DataBytes = writeDataLength;       // データバイト数
             // MarshalでpDataBuf分のメモリをアンマネージドに確保し、IntPtrへの参照を返す            
-            i2cReadData1.pDataBuf = (IntPtr)Marshal.AllocCoTaskMem(writeDatagth);
+            i2cReadData1.pDataBuf = Marshal.AllocCoTaskMem(writeDataLength);
             // byte[]へ変換するためのバッファサイズ取得
             ushort size2 = (ushort)Marshal.SizeOf(i2cReadData1);
             // アンマネージドメモリに確保
@@ -158,17 +158,17 @@ namespace EEPROMRWUty
 
             // On a nonzero status the code is shown and false returned; ReadListview keeps its
             // previous contents.
-            if (rsStatus != 0) {
+            if (rsStatus != DLL.RS_SUCCESS) {
                 m_csMessage = string.Format("I2C Read Masterに失敗しました。\nStatus Code : {0:D}", rsStatus);
                 MessageBox.Show(m_csMessage, "usb61mk2_i2c_read_master_ex() Failure",
                     MessageBoxButtons.OK, MessageBoxIcon.Error);
                 bRslt = false;
             } else {
                 // 変換                
-                Marshal.Copy(i2cReadData1.pDataBuf, readData, 0, writeDatagth);
+                Marshal.Copy(i2cReadData1.pDataBuf, readData, 0, writeDataLength);
 
                 // リードデータ表示
-                DisplayReadData(writeDatagth, readData);
+                DisplayReadData(writeDataLength, readData);
                 bRslt = true;
             }
             Marshal.FreeCoTaskMem(i2cWriteData1.pDataBuf);
@@ -187,8 +187,8 @@ namespace EEPROMRWUty
             // ライト用の変数設定//
             byte targetAdrs;            // ターゲットアドレス
             ushort eeAdrs;              // 開始アドレス          
-            ushort addrgth;             // 開始アドレスの文字列長
-            ushort writeDatagth;        // 有効データ配列の大きさ            
+            ushort addrLength;          // 開始アドレスの文字列長
+            ushort writeDataLength;     // 有効データ配列の大きさ            
             byte[] writeData;           // 書き込みデータ格納バッファ
             bool bRslt = false;
 
@@ -197,18 +197,18 @@ namespace EEPROMRWUty
             // アドレス文字列長保存（２バイト以上ならMSB・LSB分割して送信）
             if (EEPROMAdrs.Text.Length > 2)
             {
-                addrgth = 2;
+                addrLength = 2;
             }
             else
             {
-                addrgth = 1;
+                addrLength = 1;
             }
             // データ長＋アドレス分の長さを格納   
-            writeDatagth = ushort.Parse(DataLength.Text);
+            writeDataLength = ushort.Parse(DataLength.Text);
             // The frame is the address bytes followed by the data. Example: address "10" with
             // length 8 gives 9 bytes, 0x10 and then 8 grid bytes.
-            writeDatagth = (ushort)(writeDatagth + addrgth);
-            writeData = new byte[writeDatagth];
+            writeDataLength = (ushort)(writeDataLength + addrLength);
+            writeData = new byte[writeDataLength];
 
             // サブアドレスの取得＆開始位置セット
             if (EEPROMAdrs.Text.Length > 2)
@@ -222,12 +222,12 @@ namespace EEPROMRWUty
             }
 
             // WriteListview に入力された値をbyte[]に格納
-            for (ushort y = 0; y < writeDatagth - addrgth; y++)
+            for (ushort y = 0; y < writeDataLength - addrLength; y++)
             {
                 // Byte y is taken from row y / 16, column y % 16 + 1, because column 0 is ADDR.
                 // Example: y = 17 reads row 1, column 2. A cell whose text is not hex makes
                 // byte.Parse throw, and nothing is sent.
-                writeData[addrgth + y] = byte.Parse(WriteListview.Items[y / 16].SubItems[y % 16 + 1].Text, System.Globalization.NumberStyles.HexNumber);
+                writeData[addrLength + y] = byte.Parse(WriteListview.Items[y / 16].SubItems[y % 16 + 1].Text, System.Globalization.NumberStyles.HexNumber);
             }
 
             // 送信するI2Cデータバッファを作成 //
@@ -240,10 +240,10 @@ namespace EEPROMRWUty
             i2cWriteData.StopCondition = 2;                 // ストップコンディション             
             i2cWriteData.Addr10 = 0;                        // 10ビットアドレスモード (0: オフ / 1: オン)
             i2cWriteData.SubAddress = 0;                    // サブアドレス
-            i2cWriteData.DataBytes = writeDatagth;          // データバイト数
+            i2cWriteData.DataBytes = writeDataLength;       // データバイト数
             // MarshalでpDataBuf分のメモリをアンマネージドに確保し、IntPtrへの参照を返す            
-            i2cWriteData.pDataBuf = (IntPtr)Marshal.AllocCoTaskMem(writeDatagth);
-            Marshal.Copy(writeData, 0, i2cWriteData.pDataBuf, writeDatagth);   // 送信するデータバッファ
+            i2cWriteData.pDataBuf = Marshal.AllocCoTaskMem(writeDataLength);
+            Marshal.Copy(writeData, 0, i2cWriteData.pDataBuf, writeDataLength); // 送信するデータバッファ
             // byte[]へ変換するためのバッファサイズ取得
             ushort size = (ushort)Marshal.SizeOf(i2cWriteData);
             // アンマネージドメモリに確保
@@ -261,7 +261,7 @@ namespace EEPROMRWUty
             // 
             rsStatus = axREXUSB61MK2.Usb61mk2I2cWriteMaster(byte.Parse(UnitID.Text), o);
 
-            if (rsStatus != 0)
+            if (rsStatus != DLL.RS_SUCCESS)
             {
                 m_csMessage = string.Format("I2C Write Masterに失敗しました。\nStatus Code : {0:D}", rsStatus);
                 MessageBox.Show(m_csMessage, "usb61mk2_i2c_write_master() Failure",
@@ -286,7 +286,7 @@ namespace EEPROMRWUty
         {
             // 転送関連データ
             uint spiAdrs;                   // スタートアドレス
-            ushort writeDatagth;            // 書き込みデータ配列の文字列長
+            ushort writeDataLength;         // 書き込みデータ配列の文字列長
             ushort upperByte;               // 上位バイト数(アドレスバイト数で判断する)
             byte[] OpAdrs;                  // OPアドレス配列
             byte[] readData;                // リードデータ格納バッファ           
@@ -296,7 +296,7 @@ namespace EEPROMRWUty
             // Up to 8 hex digits parse, but only the low 3 bytes reach the frame.
             spiAdrs = uint.Parse(EEPROMAdrs.Text, System.Globalization.NumberStyles.HexNumber); // スタートアドレスの格納            
 
-            writeDatagth = ushort.Parse(DataLength.Text);   // データバッファの文字列長取得
+            writeDataLength = ushort.Parse(DataLength.Text); // データバッファの文字列長取得
             upperByte = 0;
 
             // アドレスデータサイズ取得
@@ -318,13 +318,13 @@ namespace EEPROMRWUty
 
             // The frame layout is opcode, then 1 to 3 address bytes, then data. Example: address
             // "0100" with length 32 gives 1 + 2 + 32 = 35 bytes.
-            writeDatagth = (ushort)(1 + upperByte + ushort.Parse(DataLength.Text));
+            writeDataLength = (ushort)(1 + upperByte + ushort.Parse(DataLength.Text));
 
             // ライト用アドレスデータ作成            
-            OpAdrs = new byte[writeDatagth];
-            ZeroMemory(OpAdrs, writeDatagth);
-            readData = new byte[writeDatagth];
-            ZeroMemory(readData, writeDatagth);
+            OpAdrs = new byte[writeDataLength];
+            ZeroMemory(OpAdrs, writeDataLength);
+            readData = new byte[writeDataLength];
+            ZeroMemory(readData, writeDataLength);
 
             // アドレス情報
             if (EEPROMAdrs.Text.Length > 4)
@@ -362,8 +362,8 @@ namespace EEPROMRWUty
                 spiData.Transbit = 0;                                                          // データ送受信時に最初に転送するビット位置（ディフォルト設定 0）
                 spiData.WriteBytes = (uint)(1 + upperByte);                                    // アドレスデータ送信バイト数
                 spiData.ReadBytes = ushort.Parse(DataLength.Text);                             // データ受信バイト数
-                spiData.pWriteDataBuf = (IntPtr)Marshal.AllocCoTaskMem(1 + upperByte);         // アドレスデータ送信 アンマネージドメモリ割り当て
-                spiData.pReadDataBuf = (IntPtr)Marshal.AllocCoTaskMem(writeDatagth);             // データ受信バッファ アンマネージドメモリ割り当て
+                spiData.pWriteDataBuf = Marshal.AllocCoTaskMem(1 + upperByte);                 // アドレスデータ送信 アンマネージドメモリ割り当て
+                spiData.pReadDataBuf = Marshal.AllocCoTaskMem(writeDataLength);                  // データ受信バッファ アンマネージドメモリ割り当て
                 // 転送パケットをIntPtrに変換
                 Marshal.Copy(OpAdrs, 0, spiData.pWriteDataBuf, 1 + upperByte);
                 // アドレスデータ送信バッファをbyte[]に変換するためのバッファサイズ取得
@@ -383,7 +383,7 @@ namespace EEPROMRWUty
                 // 
                 rsStatus = axREXUSB61MK2.Usb61mk2SpiTransmitMaster(byte.Parse(UnitID.Text), ref o1);
 
-                if (rsStatus != 0)
+                if (rsStatus != DLL.RS_SUCCESS)
                 {
                     m_csMessage = string.Format("SPI Transmit Master に失敗しました。\nStatus Code : {0:D}", rsStatus);
                     MessageBox.Show(m_csMessage, "usb61mk2_spi_transmit_master() Failure",
@@ -423,8 +423,8 @@ namespace EEPROMRWUty
                 spiDataEnable.ReadBytes = 0;                                // データ受信バイト数
                 // Only OpAdrs[0], which holds the enable opcode at this point, is sent. The
                 // address bytes already in OpAdrs[1..] wait for the write frame.
-                spiDataEnable.pWriteDataBuf = (IntPtr)Marshal.AllocCoTaskMem(1);         // データ送信 アンマネージドメモリ割り当て
-                spiDataEnable.pReadDataBuf = (IntPtr)Marshal.AllocCoTaskMem(1);            // データ受信 アンマネージドメモリ割り当て
+                spiDataEnable.pWriteDataBuf = Marshal.AllocCoTaskMem(1);                 // データ送信 アンマネージドメモリ割り当て
+                spiDataEnable.pReadDataBuf = Marshal.AllocCoTaskMem(1);                    // データ受信 アンマネージドメモリ割り当て
                 // 転送パケットをIntPtrに変換
                 Marshal.Copy(OpAdrs, 0, spiDataEnable.pWriteDataBuf, 1);
                 // 転送パケットをbyte[]に変換するためのバッファサイズ取得
@@ -447,7 +447,7 @@ namespace EEPROMRWUty
                 Marshal.FreeCoTaskMem(spiDataEnable.pReadDataBuf);
                 Marshal.FreeHGlobal(buf1);
 
-                if (rsStatus != 0)
+                if (rsStatus != DLL.RS_SUCCESS)
                 {
                     m_csMessage = string.Format("SPI Transmit Master に失敗しました。\nStatus Code : {0:D}", rsStatus);
                     MessageBox.Show(m_csMessage, "usb61mk2_spi_transmit_master() Failure",
@@ -460,9 +460,9 @@ namespace EEPROMRWUty
                     // アドレスデータ送信中にリードデータ受信＆Write設定                    
                     OpAdrs[0] = AT25080A_SPI_DIR_WRITE;
 
-                    writeDatagth = (ushort)(1 + upperByte + ushort.Parse(DataLength.Text));
+                    writeDataLength = (ushort)(1 + upperByte + ushort.Parse(DataLength.Text));
                     // 書き込みアドレスとデータをターゲットボードに送信                    
-                    for (ushort y = 0; y < writeDatagth - (1 + upperByte); y++)
+                    for (ushort y = 0; y < writeDataLength - (1 + upperByte); y++)
                     {
                         // The data uses the same grid mapping as the I2C write, placed after the
                         // opcode and address bytes.
@@ -477,12 +477,12 @@ namespace EEPROMRWUty
                     spiData.REG = 0;                                            // ユーザ制御REGからデバイスを制御する信号
                     spiData.Transbit = 0;                                       // データ送受信時に最初に転送するビット位置（ディフォルト設定 0）
                     // This byte count covers the whole frame, including the opcode and address.
-                    spiData.WriteBytes = writeDatagth;                          // データ送信バイト数
+                    spiData.WriteBytes = writeDataLength;                       // データ送信バイト数
                     spiData.ReadBytes = 0;                                      // データ受信バイト数
-                    spiData.pWriteDataBuf = (IntPtr)Marshal.AllocCoTaskMem(writeDatagth);      // データ送信 アンマネージドメモリ割り当て
-                    spiData.pReadDataBuf = (IntPtr)Marshal.AllocCoTaskMem(writeDatagth);         // データ受信 アンマネージドメモリ割り当て
+                    spiData.pWriteDataBuf = Marshal.AllocCoTaskMem(writeDataLength);           // データ送信 アンマネージドメモリ割り当て
+                    spiData.pReadDataBuf = Marshal.AllocCoTaskMem(writeDataLength);              // データ受信 アンマネージドメモリ割り当て
                     // 転送パケットをIntPtrに変換
-                    Marshal.Copy(OpAdrs, 0, spiData.pWriteDataBuf, writeDatagth);
+                    Marshal.Copy(OpAdrs, 0, spiData.pWriteDataBuf, writeDataLength);
                     // 転送パケットをbyte[]に変換するためのバッファサイズ取得
                     ushort size2 = (ushort)Marshal.SizeOf(spiData);
                     // アンマネージドメモリに確保
@@ -503,7 +503,7 @@ namespace EEPROMRWUty
                     Marshal.FreeCoTaskMem(spiData.pReadDataBuf);
                     Marshal.FreeHGlobal(buf2);
 
-                    if (rsStatus != 0)
+                    if (rsStatus != DLL.RS_SUCCESS)
                     {
                         m_csMessage = string.Format("SPI Transmit Master に失敗しました。\nStatus Code : {0:D}", rsStatus);
                         MessageBox.Show(m_csMessage, "usb61mk2_spi_transmit_master() Failure",
@@ -593,7 +593,7 @@ namespace EEPROMRWUty
 
             // On failure a message is shown and false returned. ExeCute_Click stops on false,
             // while the load and close handlers do not check it.
-            if (rsStatus != 0)
+            if (rsStatus != DLL.RS_SUCCESS)
             {
                 m_csMessage = string.Format("ターゲットの電源制御に失敗しました。\nStatus Code : {0:D}", rsStatus);
                 MessageBox.Show(m_csMessage, "usb61mk2_power_control() Failure",
@@ -619,7 +619,7 @@ namespace EEPROMRWUty
             // ターゲットのデバイスモードチェンジ
             rsStatus = axREXUSB61MK2.Usb61mk2ModeChange(byte.Parse(UnitID.Text), (int)fDevMode);
 
-            if (rsStatus != 0)
+            if (rsStatus != DLL.RS_SUCCESS)
             {
                 m_csMessage = string.Format("動作モードの変更に失敗しました。\nStatus Code : {0:D}", rsStatus);
                 MessageBox.Show(m_csMessage, "usb61mk2_mode_change() Failure",
@@ -643,7 +643,7 @@ namespace EEPROMRWUty
 
             rsStatus = axREXUSB61MK2.Usb61mk2I2cPullup(byte.Parse(UnitID.Text), fPullup);
 
-            if (rsStatus != 0)
+            if (rsStatus != DLL.RS_SUCCESS)
             {
                 m_csMessage = string.Format("プルアップ設定に失敗しました。\nStatus Code : {0:D}", rsStatus);
                 MessageBox.Show(m_csMessage, "usb61mk2_i2c_pullup() Failure",
@@ -667,7 +667,7 @@ namespace EEPROMRWUty
 
             rsStatus = axREXUSB61MK2.Usb61mk2I2cSetFreq(byte.Parse(UnitID.Text), i2cFreq);
 
-            if (rsStatus != 0)
+            if (rsStatus != DLL.RS_SUCCESS)
             {
                 m_csMessage = string.Format("I2Cバスの周波数設定に失敗しました。\nStatus Code : {0:D}", rsStatus);
                 MessageBox.Show(m_csMessage, "usb61mk2_i2c_set_freq() Failure",
@@ -711,7 +711,7 @@ namespace EEPROMRWUty
             rsStatus = axREXUSB61MK2.Usb61mk2SpiSetFreq(byte.Parse(UnitID.Text), o);
             Marshal.FreeHGlobal(buf);
 
-            if (rsStatus != 0)
+            if (rsStatus != DLL.RS_SUCCESS)
             {
                 m_csMessage = string.Format("SPIバスの周波数設定に失敗しました。\nStatus Code : {0:D}", rsStatus);
                 MessageBox.Show(m_csMessage, "usb61mk2_spi_set_freq() Failure",
@@ -734,7 +734,7 @@ namespace EEPROMRWUty
             bool bRslt = false;
             rsStatus = axREXUSB61MK2.Usb61mk2SetInterval(byte.Parse(UnitID.Text), interval);
 
-            if (rsStatus != 0)
+            if (rsStatus != DLL.RS_SUCCESS)
             {
                 m_csMessage = string.Format("送信間隔設定に失敗しました。\nStatus Code : {0:D}", rsStatus);
                 MessageBox.Show(m_csMessage, "usb61mk2_set_interval() Failure",
@@ -874,7 +874,7 @@ namespace EEPROMRWUty
             bool mode;                              // 動作モード指定用
             bool direction;                         // 転送方向指定用          
             uint forCheck;                          // 入力値確認用
-            ushort bwidth;                          // 送信間隔時間取得
+            ushort interval;                        // 送信間隔時間取得
             int useFreq;                            // 通信周波数
             bool bRslt = false;
             uint fPwrSt = 0;
@@ -970,8 +970,8 @@ namespace EEPROMRWUty
                 }
 
                 // 送信間隔時間
-                bwidth = ushort.Parse(IntervalTime.Text);           // 転送間隔時間  ms
-                bRslt = SetInterval(bwidth);
+                interval = ushort.Parse(IntervalTime.Text);         // 転送間隔時間  ms
+                bRslt = SetInterval(interval);
                 if (bRslt != true)
                 {
                     return;
@@ -987,7 +987,7 @@ namespace EEPROMRWUty
                 // previous text.
                 upClk = upApproFreq = 0;
                 rsStatus = axREXUSB61MK2.Usb61mk2SpiGetFreqEx(byte.Parse(UnitID.Text), ref upClk, ref upApproFreq);
-                if (rsStatus == 0)
+                if (rsStatus == DLL.RS_SUCCESS)
                 {
                     Freq.Text = string.Format("{0:D}", upClk);
                     ApproFreq.Text = string.Format("{0:D}", upApproFreq);
@@ -1018,8 +1018,8 @@ namespace EEPROMRWUty
                 }
 
                 // 送信記録のインターバルを設定
-                bwidth = ushort.Parse(IntervalTime.Text);           // 転送間隔時間  ms
-                bRslt = SetInterval(bwidth);
+                interval = ushort.Parse(IntervalTime.Text);         // 転送間隔時間  ms
+                bRslt = SetInterval(interval);
                 if (bRslt != true)
                 {
                     return;
@@ -1029,14 +1029,13 @@ namespace EEPROMRWUty
                 i2cPullup(1);
 
                 // 周波数設定
-                int nWriteInterval;
-                nWriteInterval = int.Parse(Freq.Text);              // 周波数
-                i2cFrequency(nWriteInterval);
+                useFreq = int.Parse(Freq.Text);                     // 周波数
+                i2cFrequency(useFreq);
 
 
                 upClk = upApproFreq = 0;
                 rsStatus = axREXUSB61MK2.Usb61mk2I2cGetFreqEx(byte.Parse(UnitID.Text), ref upClk, ref upApproFreq);
-                if (rsStatus == 0)
+                if (rsStatus == DLL.RS_SUCCESS)
                 {
                     Freq.Text = string.Format("{0:D}", upClk);
                     ApproFreq.Text = string.Format("{0:D}", upApproFreq);
