@@ -45,10 +45,8 @@ Public Class ExtEvent
         IDC_TRGMODE.SelectedIndex = 0
 
         'インタラプト with ウィンドウハンドル
-        Dim no As Integer
         ' Reading Handle makes sure the form's window exists before the control's init is called.
-        no = Me.Handle.ToInt32
-        ret = Me.axREXUSB61MK2.Usb61mk2Init(no)
+        ret = Me.axREXUSB61MK2.Usb61mk2Init(Me.Handle.ToInt32)
         If ret <> 0 Then
             IDS_STATUS.Text = "Set init failed [CODE:" & Str(ret) & "]"
             Exit Sub
