@@ -7,8 +7,8 @@ namespace REXUSB61MK2Lib
     /// </summary>
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     [global::System.Runtime.InteropServices.GuidAttribute("6A1BB26D-6DB7-4C7C-BBF1-26DCA79A44B3")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(34)))]
-    [global::System.Runtime.InteropServices.ClassInterfaceAttribute(((short)(0)))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | global::System.Runtime.InteropServices.TypeLibTypeFlags.FControl)]
+    [global::System.Runtime.InteropServices.ClassInterfaceAttribute(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
     [global::System.Runtime.InteropServices.ComSourceInterfacesAttribute("REXUSB61MK2Lib._DREXUSB61MK2Events\0\0")]
     public class REXUSB61MK2Class : _DREXUSB61MK2, REXUSB61MK2, _DREXUSB61MK2Events_Event
     {

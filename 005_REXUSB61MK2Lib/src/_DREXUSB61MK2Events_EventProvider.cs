@@ -11,11 +11,10 @@ namespace REXUSB61MK2Lib {
 
         public int m_dwCookie;
 
-        public void OnEventMsg(int a, int b) {
+        public void OnEventMsg(int wParam, int lParam) {
             // With no delegate attached, incoming events are dropped.
             if ((m_OnEventMsgDelegate != null)) {
-                m_OnEventMsgDelegate(a, b);
-                return;
+                m_OnEventMsgDelegate(wParam, lParam);
             }
         }
 
@@ -35,9 +34,9 @@ namespace REXUSB61MK2Lib {
             System.Runtime.InteropServices.ComTypes.IConnectionPoint pCP = null;
             // Fixed interface ID of the event interface whose connection point is requested from
             // the container.
-            Guid tmp = new Guid(new byte[16] {19, 242, 103, 10, 110, 132, 23, 74, 134, 123, 29, 184, 147, 207, 56, 30});
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref tmp, out pCP);
-            this.m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(pCP));
+            Guid eventInterfaceId = typeof(_DREXUSB61MK2Events).GUID;
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref eventInterfaceId, out pCP);
+            this.m_ConnectionPoint = pCP;
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
 
