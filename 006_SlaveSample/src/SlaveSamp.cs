@@ -349,7 +349,7 @@ namespace SlaveSample {
                     ChangeItem           = ReadListview.Items[ReadListview.SelectedItems[0].Index];
                     ChangeItem.SubItems[2].Text = String.Format("{0:X2}",          cdata);
                     // Fills the bit column as eight binary digits: 0x0A becomes "00001010".
-                    ChangeItem.SubItems[1].Text = String.Format(System.Convert.ToString(cdata, 2).PadLeft(8,'0'));
+                    ChangeItem.SubItems[1].Text = System.Convert.ToString(cdata, 2).PadLeft(8,'0');
                     DummyTextBox.Visible     = false;
                 }
 
@@ -427,7 +427,6 @@ namespace SlaveSample {
             }
             cInfo                            = new USB61MK2.DLL.RS_I2C_SLAVE_INFO();
             size                             = ((UInt16)Marshal.SizeOf(cInfo));
-            Marshal.AllocHGlobal(size);
             Buff                             = new byte[size];
             // The buffer goes in boxed as an object by reference, and the control may hand back a
             // different object. So the structure is read from the returned DataPtr after pinning
@@ -682,7 +681,7 @@ namespace SlaveSample {
                 // The address column is offset plus row: offset 0x20 at row 3 gives "00000023".
                 // Row index i matches Items[i] only because the list was cleared first.
                 ReadListview.Items.Add(String.Format("{0:X8}", (System.Int32)(i + lAdr)));
-                ReadListview.Items[i].SubItems.Add(String.Format(System.Convert.ToString(ldata[i], 2).PadLeft(8, '0')));
+                ReadListview.Items[i].SubItems.Add(System.Convert.ToString(ldata[i], 2).PadLeft(8, '0'));
                 ReadListview.Items[i].SubItems.Add(String.Format("{0:X2}", ldata[i]));
             }
         }
@@ -740,7 +739,7 @@ namespace SlaveSample {
         /// </summary>
         public Int32 ChangeDevMode(Int32  fDevMode) {
             Int32              lStatus;
-            lStatus            = axREXUSB61MK2.Usb61mk2SetMode(System.Byte.Parse(UnitID.Text), (byte)0);
+            lStatus            = axREXUSB61MK2.Usb61mk2SetMode(System.Byte.Parse(UnitID.Text), 0);
             if (lStatus != USB61MK2.DLL.RS_SUCCESS) {
                 MsgData = String.Format("実行モードの変更に失敗しました。\nStatus Code : {0:D}",lStatus);
                 MessageBox.Show(MsgData, "usb61mk2_set_mode() Failure",System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error);
@@ -782,25 +781,25 @@ namespace SlaveSample {
         public bool PowerCtrl() {
             Int32 lStatus;
             bool  fStatus = false;
-            Int32 lCnt = 0;
+            Int32 lPower = 0;
             switch(cmbPower.SelectedIndex) {
                 case 0:
-                    lCnt = 0;
+                    lPower = 0;
                     break;
                 case 1:
-                    lCnt = 3;
+                    lPower = 3;
                     break;
                 case 2:
-                    lCnt = 5;
+                    lPower = 5;
                     break;
                 case 3:
-                    lCnt = 7;
+                    lPower = 7;
                     break;
                 case 4:
-                    lCnt = 9;
+                    lPower = 9;
                     break;
             }
-            lStatus = axREXUSB61MK2.Usb61mk2PowerControl(System.Byte.Parse(UnitID.Text), lCnt);
+            lStatus = axREXUSB61MK2.Usb61mk2PowerControl(System.Byte.Parse(UnitID.Text), lPower);
             if (lStatus != USB61MK2.DLL.RS_SUCCESS) {
                 MsgData = String.Format("ターゲットの電源制御に失敗しました。\nStatus Code : {0:D}", lStatus);
                 MessageBox.Show(MsgData, "usb61mk2_power_control() Failure", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error);
@@ -1028,8 +1027,7 @@ namespace SlaveSample {
         /// checked, so the power step runs even if ending fails.
         /// </summary>
         private void SlaveSamp_FormClosing(object sender, System.Windows.Forms.FormClosingEventArgs e) {
-            Int32              lStatus;
-            lStatus = axREXUSB61MK2.Usb61mk2I2cSlaveEnd(System.Byte.Parse(UnitID.Text));
+            axREXUSB61MK2.Usb61mk2I2cSlaveEnd(System.Byte.Parse(UnitID.Text));
             cmbPower.SelectedIndex = 0;
             PowerCtrl();
         }

@@ -219,7 +219,7 @@ Public Class SlaveSample
             ByteData = Val("&H" & DummyTextBox.Text)
             LVSelItem = ReadListview.Items.Item(ReadListview.SelectedItems(0).Index)
 
-            LVSelItem.SubItems(1).Text = String.Format(Convert.ToString(ByteData, 2).PadLeft(8, "0"c))
+            LVSelItem.SubItems(1).Text = Convert.ToString(ByteData, 2).PadLeft(8, "0"c)
             LVSelItem.SubItems(2).Text = String.Format("{0:X2}", ByteData)
             DummyTextBox.Visible = False
         End If
@@ -246,7 +246,7 @@ Public Class SlaveSample
 
         'SPI Slave Modeの設定
         RetCode = AxREXUSB61MK2.Usb61mk2SpiSlaveStart(Val(UnitID.Text))
-        If RetCode <> 0 Then
+        If RetCode <> RexUsb61mk2.RS_SUCCESS Then
             MsgData = "SPI Slave開始に失敗しました。(" & Str(RetCode) & ")"
             MsgBox(MsgData, MsgBoxStyle.OkOnly, "usb61mk2_spi_slave_start() Failure")
             Exit Sub
@@ -264,7 +264,7 @@ Public Class SlaveSample
 
         'SPI Slave Modeの解除
         RetCode = AxREXUSB61MK2.Usb61mk2SpiSlaveEnd(Val(UnitID.Text))
-        If RetCode <> 0 Then
+        If RetCode <> RexUsb61mk2.RS_SUCCESS Then
             MsgData = "SPI Slave停止に失敗しました。(" & Str(RetCode) & ")"
             MsgBox(MsgData, MsgBoxStyle.OkOnly, "usb61mk2_spi_slave_end() Failure")
             Exit Sub
@@ -280,7 +280,7 @@ Public Class SlaveSample
         Dim RetCode As Integer
         Dim Channel As Byte
         Dim Offset As UInt16
-        Dim Datalengthe As UInt16
+        Dim Length As UInt16
         Dim i As UInt16
         Dim ReadData() As Byte 'データ読込
 
@@ -289,10 +289,10 @@ Public Class SlaveSample
 
         'データリードバッファをクリア
         Offset = Val("&H" & Me.Offset.Text)
-        Datalengthe = Val("&H" & DataLength.Text)
-        ' ReDim takes the upper bound, so the buffer holds Datalengthe + 1 bytes. Offset and
+        Length = Val("&H" & DataLength.Text)
+        ' ReDim takes the upper bound, so the buffer holds Length + 1 bytes. Offset and
         ' length are read as hex, so the default length "10" means 16 bytes.
-        ReDim ReadData(Datalengthe)
+        ReDim ReadData(Length)
 
         ' The list is cleared before the call, so a failed read leaves it empty.
         ReadListview.Items.Clear()
@@ -304,22 +304,22 @@ Public Class SlaveSample
         End If
 
         'データの読み込み（スレーブデータ）
-        RetCode = AxREXUSB61MK2.Usb61mk2SpiReadSlaveData(Val(UnitID.Text), Channel, Offset, Datalengthe, ReadData)
-        If RetCode <> 0 Then
+        RetCode = AxREXUSB61MK2.Usb61mk2SpiReadSlaveData(Val(UnitID.Text), Channel, Offset, Length, ReadData)
+        If RetCode <> RexUsb61mk2.RS_SUCCESS Then
             MsgData = "SPI Slave Data Readに失敗しました。(" & Str(RetCode) & ")"
             MsgBox(MsgData, MsgBoxStyle.OkOnly, "usb61mk2_spi_read_slave_data() Failure")
             Exit Sub
         End If
 
         'データリストビューへ書き込み
-        For i = 0 To Datalengthe - 1
+        For i = 0 To Length - 1
             ' The first column is the row index i counted from Offset. Offset itself is not added
             ' to it.
             ReadListview.Items.Add(String.Format("{0:X8}", i))
             ' Column 1 is the byte in binary, padded to 8 digits, so 0x0A shows as 00001010.
             ' Column 2 is the hex byte. It is the only column that can be edited and the one
             ' btnWriteData_Click reads back.
-            ReadListview.Items.Item(i).SubItems.Add(String.Format(Convert.ToString(ReadData(i), 2).PadLeft(8, "0"c)))
+            ReadListview.Items.Item(i).SubItems.Add(Convert.ToString(ReadData(i), 2).PadLeft(8, "0"c))
             ReadListview.Items.Item(i).SubItems.Add(String.Format("{0:X2}", ReadData(i)))
         Next i
 
@@ -330,7 +330,7 @@ Public Class SlaveSample
         Dim LVSelItem As ListViewItem
         Dim Channel As Byte
         Dim Offset As UInt16
-        Dim Datalengthe As UInt16
+        Dim Length As UInt16
         Dim i As UInt16
         Dim WriteData() As Byte 'データ書込
 
@@ -340,16 +340,16 @@ Public Class SlaveSample
         'データライトバッファを確保
         Offset = Val("&H" & Me.Offset.Text)
         ' Length is hex, so "10" writes the hex column of the first 16 rows.
-        Datalengthe = Val("&H" & DataLength.Text)
-        ReDim WriteData(Datalengthe)
-        If ReadListview.Items.Count < Datalengthe Then
+        Length = Val("&H" & DataLength.Text)
+        ReDim WriteData(Length)
+        If ReadListview.Items.Count < Length Then
             MsgBox("データ長が読込データの行数を越えています。" & vbCrLf & "先にデータを読み込んでください。", MsgBoxStyle.OkOnly, "データ長入力エラー")
             Exit Sub
         End If
 
         'データライトバッファへの書込み
-        For i = 0 To Datalengthe - 1
-            ' The list view must already hold at least Datalengthe rows, as a read with the same
+        For i = 0 To Length - 1
+            ' The list view must already hold at least Length rows, as a read with the same
             ' length leaves it. Each byte comes from the row's hex column.
             LVSelItem = ReadListview.Items.Item(i)
             WriteData(i) = Val("&H" & LVSelItem.SubItems.Item(2).Text)
@@ -363,8 +363,8 @@ Public Class SlaveSample
         End If
 
         'データの書き込み（スレーブデータ）
-        RetCode = AxREXUSB61MK2.Usb61mk2SpiWriteSlaveData(Val(UnitID.Text), Channel, Offset, Datalengthe, WriteData)
-        If RetCode <> 0 Then
+        RetCode = AxREXUSB61MK2.Usb61mk2SpiWriteSlaveData(Val(UnitID.Text), Channel, Offset, Length, WriteData)
+        If RetCode <> RexUsb61mk2.RS_SUCCESS Then
             MsgData = "SPI Slave Data Writeに失敗しました。(" & Str(RetCode) & ")"
             MsgBox(MsgData, MsgBoxStyle.OkOnly, "usb61mk2_spi_write_slave_data() Failure")
             Exit Sub
@@ -404,7 +404,7 @@ Public Class SlaveSample
 
         'コンフィグの読み込み（スレーブコンフィグ）
         RetCode = AxREXUSB61MK2.Usb61mk2SpiReadSlaveConfig(Val(UnitID.Text), Channel, ReadConfig)
-        If RetCode <> 0 Then
+        If RetCode <> RexUsb61mk2.RS_SUCCESS Then
             MsgData = "SPI Slave Config Readに失敗しました。(" & Str(RetCode) & ")"
             MsgBox(MsgData, MsgBoxStyle.OkOnly, "usb61mk2_spi_read_slave_config() Failure")
             Marshal.FreeHGlobal(ptr)
@@ -684,7 +684,7 @@ Public Class SlaveSample
 
         'コンフィグの書き込み（スレーブコンフィグ）
         RetCode = AxREXUSB61MK2.Usb61mk2SpiWriteSlaveConfig(Val(UnitID.Text), Channel, WriteConfig)
-        If RetCode <> 0 Then
+        If RetCode <> RexUsb61mk2.RS_SUCCESS Then
             MsgData = "SPI Slave Config Writeに失敗しました。(" & Str(RetCode) & ")"
             MsgBox(MsgData, MsgBoxStyle.OkOnly, "usb61mk2_spi_write_slave_config() Failure")
             Exit Sub
@@ -707,7 +707,7 @@ Public Class SlaveSample
 
         'スレーブのステータス読込
         RetCode = AxREXUSB61MK2.Usb61mk2SpiReadSlaveStatus(Val(UnitID.Text), InstructionCh0, RegisterCh0, InstructionCh1, RegisterCh1)
-        If RetCode <> 0 Then
+        If RetCode <> RexUsb61mk2.RS_SUCCESS Then
             MsgData = "SPI Slave Status Readに失敗しました。(" & Str(RetCode) & ")"
             MsgBox(MsgData, MsgBoxStyle.OkOnly, "usb61mk2_spi_read_slave_status() Failure")
             Exit Sub
@@ -750,7 +750,7 @@ Public Class SlaveSample
 
         'スレーブのステータス書込
         RetCode = AxREXUSB61MK2.Usb61mk2SpiWriteSlaveStatus(Val(UnitID.Text), st_ch0, rg_ch0, st_ch1, rg_ch1)
-        If RetCode <> 0 Then
+        If RetCode <> RexUsb61mk2.RS_SUCCESS Then
             MsgData = "SPI Slave Status Writeに失敗しました。(" & Str(RetCode) & ")"
             MsgBox(MsgData, MsgBoxStyle.OkOnly, "usb61mk2_spi_write_slave_status() Failure")
             Exit Sub
@@ -769,12 +769,12 @@ Public Class SlaveSample
         fRet = False
 
         RetCode = AxREXUSB61MK2.Usb61mk2SetMode(Val(UnitID.Text), 0)
-        If RetCode <> 0 Then
+        If RetCode <> RexUsb61mk2.RS_SUCCESS Then
             MsgData = "実行モードの変更に失敗しました。(" & Str(RetCode) & ")"
             MsgBox(MsgData, MsgBoxStyle.OkOnly, "usb61mk2_set_mode() Failure")
         Else
             RetCode = AxREXUSB61MK2.Usb61mk2ModeChange(Val(UnitID.Text), fDevMode)
-            If RetCode <> 0 Then
+            If RetCode <> RexUsb61mk2.RS_SUCCESS Then
                 MsgData = "動作モードの変更に失敗しました。(" & Str(RetCode) & ")"
                 MsgBox(MsgData, MsgBoxStyle.OkOnly, "usb61mk2_mode_change() Failure")
             Else
@@ -792,7 +792,6 @@ Public Class SlaveSample
         ' This applies the supply chosen in cmbPower to the unit. Every hardware button calls it
         ' first, so a changed voltage takes effect on the next button press. It returns True only
         ' when the unit returns 0.
-        Dim fstat As Integer
         Dim RetCode As Integer
         Dim Ret As Object
         Dim SubPower As Integer
@@ -800,10 +799,9 @@ Public Class SlaveSample
         Ret = False
 
         '  電源制御の取得
-        fstat = cmbPower.SelectedIndex
         ' Combo index maps to supply code as follows: none gives 0, 1.8V gives 3, 2.5V gives 5,
         ' 3.3V gives 7 and 5.0V gives 9. An index outside 0 to 4 leaves SubPower at 0.
-        Select Case fstat
+        Select Case cmbPower.SelectedIndex
             Case 0 : SubPower = 0
             Case 1 : SubPower = 3
             Case 2 : SubPower = 5
@@ -813,7 +811,7 @@ Public Class SlaveSample
 
         ' パワーコントロールによるターゲットへの電源供給
         RetCode = AxREXUSB61MK2.Usb61mk2PowerControl(Val(UnitID.Text), SubPower)
-        If RetCode <> 0 Then
+        If RetCode <> RexUsb61mk2.RS_SUCCESS Then
             MsgData = "ターゲットの電源制御に失敗しました。(" & Str(RetCode) & ")"
             MsgBox(MsgData, MsgBoxStyle.OkOnly, "usb61mk2_power_control() Failure")
         Else
@@ -1158,11 +1156,8 @@ Public Class SlaveSample
     ' ユニットID設定
     '
     Private Sub btnSetID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetID.Click
-        Dim ret As Object
-
         '動作モードを停止モードへ変更
-        ret = ChangeDevMode(0)
-        If ret = False Then Exit Sub
+        If ChangeDevMode(0) = False Then Exit Sub
 
         'ボタンコントロール
         btnWriteData.Enabled = True
